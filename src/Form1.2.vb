@@ -123,6 +123,10 @@ Partial Public Class Form1
             ' The path is built from the executable's folder, not the current directory.
             Dim path As String = curdir & "\repcome.xml"
             jidouautou.ds.商品リスト.ReadXml(path)
+            ' Mono's grid shows no values for rows added after it was bound to an empty table, so it is
+            ' bound again once the rows are in.
+            DataGridView3.DataSource = Nothing
+            DataGridView3.DataSource = jidouautou.ds.商品リスト
         Catch ex As Exception
 
         End Try

@@ -2,7 +2,6 @@ Imports System.Xml.Linq
 Imports System.Threading
 Imports System.Runtime.InteropServices
 Imports Hal.CookieGetterSharp
-Imports twitter = Twitterizer
 Imports System.IO
 Imports System.Text
 Imports System.Text.RegularExpressions

@@ -10,14 +10,6 @@ Imports System.Xml
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    <DllImport("winmm.dll", CharSet:=CharSet.Auto)> _
-    Private Shared Function mciSendString( _
-            ByVal command As [String], _
-            ByVal buffer As StringBuilder, _
-            ByVal bufferSize As Integer, _
-            ByVal hwndCallback As IntPtr _
-    ) As Integer
-    End Function
 
 
     ''' <summary>
@@ -173,6 +165,8 @@ Partial Public Class Form1
     Private Sub 自動応答JToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 自動応答JToolStripMenuItem.Click
         Dim jidouautou1 As New jidouautou
         jidouautou1.ShowDialog(Me)
+        ' The replies that test() searches are the ones just edited and saved.
+        DataGridView3.DataSource = jidouautou1.ds.商品リスト
         jidouautou1.Dispose()
     End Sub
     Private Sub bouyomi()

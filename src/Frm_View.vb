@@ -58,6 +58,25 @@ Public Class Frm_View
 
 
     '***************************************************************************
+    'フィルタグラフの作成
+    '***************************************************************************
+    Private Sub CreateGraph(ByVal graph As DirectShowDefine.IGraphBuilder, ByVal pin As DirectShowDefine.IPin)
+        Try
+            Dim hr As Integer = graph.Render(pin)
+            If (hr <> 0) Then Throw New DirectShowUtility.DirectShowException(hr, "フィルタグラフが作成できません。")
+            mSmp = graph
+            mGrp = graph
+            ViewSizeChange()
+        Catch ex As Exception
+            DirectShowUtility.ReleaseInstance(Of DirectShowDefine.IGraphBuilder)(graph)
+            mGrp = Nothing
+            mSmp = Nothing
+            MsgBox(ex.Message)
+        End Try
+    End Sub
+
+
+    '***************************************************************************
     'フィルターグラフの開放
     '***************************************************************************
     Public Sub ReleaseGraph()

@@ -45,6 +45,9 @@ Public Class jidouautou
             Using reader As XmlReader = XmlReader.Create(easyPath, settings)
                 ds.商品リスト.ReadXml(reader)
             End Using
+            ' Bound again so that Mono's grid shows the values of the rows just read.
+            DataGridView1.DataSource = Nothing
+            DataGridView1.DataSource = ds.商品リスト
         Catch ex As Exception
         End Try
 

@@ -1,0 +1,3 @@
+Public Class chikuran
+
+End Class
