@@ -115,8 +115,18 @@ Partial Public Class Form1
             id = dict2(linkc)
         End If
         If IsDigit(id) Then
-            Process.Start("http://www.nicovideo.jp/user/" & id)
+            burauza("http://www.nicovideo.jp/user/" & id)
         End If
+    End Sub
+
+    ''' <summary>Opens the address in the browser.</summary>
+    Friend Shared Sub burauza(ByVal url As String)
+        Try
+            Process.Start(url)
+        Catch ex As System.ComponentModel.Win32Exception
+            ' Mono on Linux can't open an address itself; the desktop's opener does.
+            Process.Start("xdg-open", url)
+        End Try
     End Sub
 
     Private Shared Function csv_koumoku(ByVal value As Object) As String

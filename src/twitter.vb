@@ -5,7 +5,7 @@ Public Class twitter
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        System.Diagnostics.Process.Start("https://twitter.com/intent/tweet?text=" & Uri.EscapeDataString(TextBox1.Text))
+        Form1.burauza("https://twitter.com/intent/tweet?text=" & Uri.EscapeDataString(TextBox1.Text))
         Me.Close()
     End Sub
 

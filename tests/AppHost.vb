@@ -34,12 +34,21 @@ Public Module AppHost
     End Sub
 
     ''' <summary>Starts the program and returns its main window once it is shown.</summary>
-    Public Function Start() As Form1
+    Public Function Start(Optional ByVal keepFiles As Boolean = False) As Form1
         Global.My.MySettings.Default.Reset()
+        If Not keepFiles Then
+            For Each name As String In {"kote.xml", "kote_color.xml", "nglist.txt", "repcome.xml"}
+                File.Delete(Path.Combine(Folder, name))
+            Next
+        End If
         Dim idle As New ManualResetEvent(False)
+        Dim ready As EventHandler = Sub()
+                                        If Application.OpenForms.OfType(Of Form1)().Any(Function(x) x.Visible) Then idle.Set()
+                                    End Sub
         thread = New Thread(Sub()
-                                AddHandler Application.Idle, Sub() idle.Set()
+                                AddHandler Application.Idle, ready
                                 Call New Global.My.MyApplication().Run(New String() {})
+                                RemoveHandler Application.Idle, ready
                             End Sub)
         thread.SetApartmentState(ApartmentState.STA)
         thread.IsBackground = True
@@ -65,6 +74,29 @@ Public Module AppHost
         Return CType(c.Invoke(f), T)
     End Function
 
+    ''' <summary>The main grid's rows, the first five cells of each joined by "|".</summary>
+    Public Function GridRows(ByVal f As Form1) As String()
+        Return UI(f, Function() f.DataGridView1.Rows.Cast(Of DataGridViewRow)().Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell)().Take(5).Select(Function(c) Convert.ToString(c.Value)))).ToArray())
+    End Function
+
+    ''' <summary>Hands one chat to the window as its comment reader does.</summary>
+    Public Sub Receive(ByVal f As Form1, ByVal no As Integer, ByVal user As String, ByVal text As String, Optional ByVal premium As String = Nothing, Optional ByVal mail As String = Nothing)
+        Dim x As New XElement("chat", New XAttribute("thread", 1), New XAttribute("no", no), New XAttribute("vpos", 0), New XAttribute("date", 1700000000),
+                              New XAttribute("user_id", user), text)
+        If premium IsNot Nothing Then x.Add(New XAttribute("premium", premium))
+        If mail IsNot Nothing Then x.Add(New XAttribute("mail", mail), New XAttribute("anonymity", 1))
+        GetType(Form1).GetMethod("OnReceiveChat", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {x.ToString()})
+    End Sub
+
+    ''' <summary>Connects the window to a programme with the browser whose cookie file was written.</summary>
+    Public Sub Connect(ByVal f As Form1, ByVal lv As String)
+        UI(f, Sub()
+                  f.browser_ComboBox.SelectedIndex = 1
+                  f.lv_TextBox.Text = lv
+                  f.ToolStripButton1.PerformClick()
+              End Sub)
+    End Sub
+
     Public Sub WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 15)
         Dim limit As DateTime = Now.AddSeconds(seconds)
         Do Until condition()
@@ -82,6 +114,72 @@ Public Module AppHost
                 End Function, seconds)
         Dim text As String = box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)
         box.Invoke(Sub() box.Close())
+        Return text
+    End Function
+End Module
+
+''' <summary>Another viewer of the site: posts through the stand-in as a second program would.</summary>
+Public Module OtherClient
+    Private Function Fetch(ByVal url As String, ByVal session As String) As String
+        Using wc As New Net.WebClient With {.Encoding = Text.Encoding.UTF8}
+            wc.Headers.Add("Cookie", "user_session=" & session)
+            Return wc.DownloadString(url)
+        End Using
+    End Function
+
+    ''' <summary>Posts an ordinary comment (mail 184 for an anonymous one) and returns its number.</summary>
+    Public Function Post(ByVal session As String, ByVal lv As String, ByVal text As String, Optional ByVal mail As String = "") As Integer
+        Dim ps As XElement = XElement.Parse(Fetch("http://live.nicovideo.jp/api/getplayerstatus?v=" & lv, session))
+        Dim thread As String = ps.Element("ms").Element("thread").Value
+        Using tc As New Net.Sockets.TcpClient("127.0.0.1", CInt(ps.Element("ms").Element("port").Value)), ns = tc.GetStream()
+            Dim send = Sub(s As String)
+                           Dim b = System.Text.Encoding.UTF8.GetBytes(s & vbNullChar)
+                           ns.Write(b, 0, b.Length)
+                       End Sub
+            Dim read = Function(head As String) As XElement
+                           Dim buf As New List(Of Byte)
+                           Do
+                               Dim b As Integer = ns.ReadByte()
+                               If b > 0 Then buf.Add(CByte(b)) : Continue Do
+                               Dim msg As String = System.Text.Encoding.UTF8.GetString(buf.ToArray())
+                               buf.Clear()
+                               If msg.StartsWith(head) Then Return XElement.Parse(msg)
+                           Loop
+                       End Function
+            send("<thread thread=""" & thread & """ version=""20061206"" res_from=""0"" />")
+            Dim th As XElement = read("<thread ")
+            Dim key As String = Fetch("http://live.nicovideo.jp/api/getpostkey?thread=" & thread & "&block_no=" & ((CInt(th.@last_res) + 1) \ 100), session).Split("="c)(1)
+            Dim chat As New XElement("chat", New XAttribute("thread", thread), New XAttribute("ticket", th.@ticket), New XAttribute("vpos", 0), New XAttribute("postkey", key), New XAttribute("mail", mail), New XAttribute("user_id", ps.Element("user").Element("user_id").Value), text)
+            send(chat.ToString())
+            Return CInt(read("<chat_result").@no)
+        End Using
+    End Function
+
+    ''' <summary>Posts as the programme's owner through the broadcast address.</summary>
+    Public Sub Broadcast(ByVal lv As String, ByVal body As String)
+        Dim token As String = XElement.Parse(Fetch("http://live.nicovideo.jp/api/getpublishstatus?v=" & lv, "owner-session")).Descendants("token").First().Value
+        Fetch("http://watch.live.nicovideo.jp/api/broadcast/" & lv & "?body=" & Uri.EscapeDataString(body) & "&token=" & token, "owner-session")
+    End Sub
+End Module
+
+''' <summary>Stands in for the desktop's URL opener (xdg-open), recording what the program opens.</summary>
+Public Module Opener
+    Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), "opener" & Process.GetCurrentProcess().Id)
+    Public ReadOnly Log As String = Path.Combine(dir, "opened")
+
+    Public Sub Install()
+        If Directory.Exists(dir) Then Exit Sub
+        Directory.CreateDirectory(dir)
+        File.WriteAllText(Path.Combine(dir, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> """ & Log & """" & vbLf)
+        Environment.SetEnvironmentVariable("PATH", dir & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Process.Start(New ProcessStartInfo("chmod", "+x """ & Path.Combine(dir, "xdg-open") & """") With {.UseShellExecute = False}).WaitForExit()
+    End Sub
+
+    Public Function Opened() As String
+        WaitFor(Function() File.Exists(Log))
+        Threading.Thread.Sleep(200)
+        Dim text As String = File.ReadAllText(Log).Trim()
+        File.Delete(Log)
         Return text
     End Function
 End Module

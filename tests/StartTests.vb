@@ -11,9 +11,8 @@ Public Class StartTests
         Dim ds As New DataSet1
         ds.商品リスト.Rows.Add("こんにちは", "いらっしゃい")
         ds.商品リスト.WriteXml(Path.Combine(Folder, "repcome.xml"))
-        IO.File.Delete(kote & ".bak")
 
-        Dim f As Form1 = AppHost.Start()
+        Dim f As Form1 = AppHost.Start(keepFiles:=True)
         Try
             Assert.Equal(746, f.Width)
             Assert.Equal({"荒らし"}, UI(f, Function() f.ListBox1.Items.Cast(Of String)().ToArray()))
@@ -21,9 +20,9 @@ Public Class StartTests
             Assert.Equal("Pink", f.Serial_Obj("はなちゃん"))
             Assert.Equal("いらっしゃい", UI(f, Function() f.DataGridView3.Item(1, 0).Value))
             f.ht3("3000003") = "うんえい"
-        Finally
             IO.File.Delete(kote)
             IO.File.Delete(color)
+        Finally
             AppHost.Stop(f)
         End Try
         Assert.Equal("うんえい", Form1.XmlDeserialize(kote)("3000003"))
