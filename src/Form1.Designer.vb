@@ -1040,6 +1040,8 @@ Partial Class Form1
         '
         'DataGridView3
         '
+        Me.DataGridView3.AllowUserToAddRows = False
+        Me.DataGridView3.ReadOnly = True
         Me.DataGridView3.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DataGridView3.Location = New System.Drawing.Point(760, 686)
         Me.DataGridView3.Name = "DataGridView3"

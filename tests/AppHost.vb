@@ -11,6 +11,9 @@ Public Module AppHost
     Public Const Port As Integer = 18790
     Private site As Process
     Private thread As Thread
+    Private ReadOnly runs As New Concurrent.BlockingCollection(Of Action)
+    Private ReadOnly idle As New ManualResetEvent(False)
+    Private ReadOnly ended As New ManualResetEvent(False)
 
     ''' <summary>Runs the stand-in for the site once for the whole test run.</summary>
     Public Sub StartSite()
@@ -18,7 +21,7 @@ Public Module AppHost
         site = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" {1}", Path.Combine(Folder, "Site.exe"), Port)) With {.UseShellExecute = False, .RedirectStandardOutput = True})
         site.StandardOutput.ReadLine()
         Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:" & Port)
-        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() site.Kill()
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() site.Kill()
     End Sub
 
     ''' <summary>Writes the chosen browser's cookie file with the session of a user of site.xml.</summary>
@@ -41,18 +44,29 @@ Public Module AppHost
                 File.Delete(Path.Combine(Folder, name))
             Next
         End If
-        Dim idle As New ManualResetEvent(False)
-        Dim ready As EventHandler = Sub()
-                                        If Application.OpenForms.OfType(Of Form1)().Any(Function(x) x.Visible) Then idle.Set()
-                                    End Sub
-        thread = New Thread(Sub()
-                                AddHandler Application.Idle, ready
-                                Call New Global.My.MyApplication().Run(New String() {})
-                                RemoveHandler Application.Idle, ready
-                            End Sub)
-        thread.SetApartmentState(ApartmentState.STA)
-        thread.IsBackground = True
-        thread.Start()
+        ' Every start runs on the same thread: Mono's Windows Forms keeps some state per first UI thread.
+        If thread Is Nothing Then
+            thread = New Thread(Sub()
+                                    AddHandler Application.Idle, Sub()
+                                                                     If Application.OpenForms.OfType(Of Form1)().Any(Function(x) x.Visible) Then idle.Set()
+                                                                 End Sub
+                                    For Each run As Action In runs.GetConsumingEnumerable()
+                                        run()
+                                        ended.Set()
+                                    Next
+                                End Sub)
+            thread.SetApartmentState(ApartmentState.STA)
+            thread.IsBackground = True
+            thread.Start()
+        End If
+        idle.Reset()
+        ended.Reset()
+        runs.Add(Sub()
+                     ' A new process would start without the dialogs' default instances of a previous run.
+                     Global.My.MyProject.Forms.jidouautou = Nothing
+                     Global.My.MyProject.Forms.bouyomichan = Nothing
+                     Call New Global.My.MyApplication().Run(New String() {})
+                 End Sub)
         idle.WaitOne(15000)
         Return Application.OpenForms.OfType(Of Form1)().First()
     End Function
@@ -62,8 +76,15 @@ Public Module AppHost
         For Each d As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x IsNot f).ToArray()
             UI(d, Sub() d.Close())
         Next
+        ' A connected window is stopped first, as a user does; the reader notices the stop with the
+        ' next comment, so one is posted.
+        If UI(f, Function() f.BackgroundWorker2.IsBusy) Then
+            UI(f, Sub() f.ToolStripButton2.PerformClick())
+            Post("viewer-session", UI(f, Function() f.lv_TextBox.Text), "おつ")
+            WaitFor(Function() Not UI(f, Function() f.BackgroundWorker2.IsBusy), 5)
+        End If
         UI(f, Sub() f.Close())
-        thread.Join(10000)
+        ended.WaitOne(10000)
     End Sub
 
     Public Sub UI(ByVal c As Control, ByVal action As Action)

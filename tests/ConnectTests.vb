@@ -33,9 +33,9 @@ Public Class ConnectTests
         Cookie("Firefox", "viewer-session")
         Dim f As Form1 = AppHost.Start()
         Try
-            Connect(f, "lv100")
+            Connect(f, "lv110")
             WaitFor(Function() GridRows(f).Length >= 1)
-            Post("viewer-session", "lv100", "リンク")
+            Post("viewer-session", "lv110", "リンク")
             WaitFor(Function() GridRows(f).Last().Contains("|はなこ|"))
             Dim click = GetType(Form1).GetMethod("DataGridView1_CellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
             UI(f, Sub() click.Invoke(f, {f.DataGridView1, New DataGridViewCellEventArgs(1, f.DataGridView1.Rows.Count - 1)}))

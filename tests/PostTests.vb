@@ -1,0 +1,97 @@
+Public Class PostTests
+
+    Private Shared Function LastRow(ByVal f As Form1, ByVal text As String) As String()
+        WaitFor(Function() GridRows(f).Any(Function(r) r.Contains("|" & text & "|")))
+        Return GridRows(f).Last(Function(r) r.Contains("|" & text & "|")).Split("|"c)
+    End Function
+
+    <Fact>
+    Public Sub Post_Ordinary184BroadcasterBspAndFixedPhrase()
+        StartSite()
+        Cookie("Firefox", "owner-session")
+        Dim f As Form1 = AppHost.Start()
+        Try
+            Connect(f, "lv200")
+            WaitFor(Function() GridRows(f).Length >= 1)
+            UI(f, Sub()
+                      f.coment_TextBox.Text = "普通です"
+                      f.kakikomi_Button.PerformClick()
+                  End Sub)
+            Assert.Equal({"たろう", "プレミアム"}, LastRow(f, "普通です").Skip(1).Take(4).Where(Function(c, i) i <> 1 AndAlso i <> 2))
+            WaitFor(Function() UI(f, Function() f.coment_TextBox.Text = "" AndAlso Not f.BackgroundWorker1.IsBusy))
+
+            UI(f, Sub()
+                      f.tokumei_CheckBox.Checked = True
+                      f.coment_TextBox.Text = "名無しです"
+                      f.kakikomi_Button.PerformClick()
+                  End Sub)
+            Dim row As String() = LastRow(f, "名無しです")
+            Assert.DoesNotContain(row(1), {"たろう", "1000001"})
+            WaitFor(Function() Not UI(f, Function() f.BackgroundWorker1.IsBusy))
+
+            UI(f, Sub()
+                      f.unei_CheckBox.Checked = True
+                      f.coment_TextBox.Text = "主です"
+                      f.kakikomi_Button.PerformClick()
+                  End Sub)
+            Assert.Equal("放送主", LastRow(f, "主です")(4))
+            WaitFor(Function() Not UI(f, Function() f.BackgroundWorker1.IsBusy))
+
+            UI(f, Sub()
+                      f.bsp_CheckBox.Checked = True
+                      f.coment_TextBox.Text = "宣伝です"
+                      f.kakikomi_Button.PerformClick()
+                  End Sub)
+            Assert.Equal("BSP", LastRow(f, "宣伝です")(4))
+            WaitFor(Function() Not UI(f, Function() f.BackgroundWorker1.IsBusy))
+
+            UI(f, Sub()
+                      f.bsp_CheckBox.Checked = False
+                      f.TextBox_2.Text = "定型文です"
+                      f.Button4.PerformClick()
+                  End Sub)
+            LastRow(f, "定型文です")
+        Finally
+            AppHost.Stop(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Post_ToUnknownProgramme_ShowsMessage()
+        StartSite()
+        Cookie("Firefox", "viewer-session")
+        Dim f As Form1 = AppHost.Start()
+        Try
+            UI(f, Sub()
+                      f.browser_ComboBox.SelectedIndex = 1
+                      f.lv_TextBox.Text = "lv999"
+                      f.ToolStripButton1.PerformClick()
+                      f.coment_TextBox.Text = "届かない"
+                      f.kakikomi_Button.PerformClick()
+                  End Sub)
+            Assert.Equal("コメント送信中に何らかのエラーが発生しました。", CloseMessage())
+            Assert.Equal("届かない", UI(f, Function() f.coment_TextBox.Text))
+        Finally
+            AppHost.Stop(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AutoReply_AnswersMatchingComment()
+        StartSite()
+        Cookie("Firefox", "owner-session")
+        Dim ds As New DataSet1
+        ds.商品リスト.Rows.Add("おはようございます", "おはよう！")
+        ds.商品リスト.WriteXml(Path.Combine(Folder, "repcome.xml"))
+        Dim f As Form1 = AppHost.Start(keepFiles:=True)
+        Try
+            UI(f, Sub() f.jidououtou_CheckBox.Checked = True)
+            Connect(f, "lv300")
+            WaitFor(Function() GridRows(f).Length >= 1)
+            Dim no As Integer = Post("viewer-session", "lv300", "おはよう")
+            Assert.Equal("放送主", LastRow(f, ">>" & no & "さん おはよう！")(4))
+        Finally
+            AppHost.Stop(f)
+        End Try
+    End Sub
+End Class
