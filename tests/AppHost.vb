@@ -118,6 +118,18 @@ Public Module AppHost
               End Sub)
     End Sub
 
+    ''' <summary>Clicks a menu item or button that opens a modal dialog and returns the dialog once shown.</summary>
+    Public Function OpenDialog(Of T As Form)(ByVal f As Form1, ByVal click As Action) As T
+        f.BeginInvoke(click)
+        Dim d As T = Nothing
+        WaitFor(Function()
+                    d = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                    Return d IsNot Nothing
+                End Function)
+        UI(f, Sub() Application.DoEvents())
+        Return d
+    End Function
+
     Public Sub WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 15)
         Dim limit As DateTime = Now.AddSeconds(seconds)
         Do Until condition()

@@ -45,3 +45,26 @@ Public Class ConnectTests
         End Try
     End Sub
 End Class
+
+Public Class CookieTests
+
+    <Fact>
+    Public Sub BrowserWithoutCookieFile_ShowsMessage_AndDoesNotConnect()
+        StartSite()
+        Cookie("Opera", Nothing)
+        Dim f As Form1 = AppHost.Start()
+        Try
+            f.BeginInvoke(Sub()
+                              f.browser_ComboBox.SelectedIndex = 3
+                              f.lv_TextBox.Text = "lv100"
+                              f.ToolStripButton1.PerformClick()
+                          End Sub)
+            Assert.Equal("ブラウザが確認できませんでした。", CloseMessage())
+            UI(f, Sub() Application.DoEvents())
+            Assert.False(UI(f, Function() f.BackgroundWorker2.IsBusy))
+            Assert.Equal("", UI(f, Function() f.title_LinkLabel.Text))
+        Finally
+            AppHost.Stop(f)
+        End Try
+    End Sub
+End Class
