@@ -165,8 +165,9 @@ Partial Public Class Form1
     Private Sub 自動応答JToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 自動応答JToolStripMenuItem.Click
         Dim jidouautou1 As New jidouautou
         jidouautou1.ShowDialog(Me)
-        ' The replies that test() searches are the ones just edited and saved.
-        DataGridView3.DataSource = jidouautou1.ds.商品リスト
+        ' The replies that test() searches are the ones just edited and saved, without the grid's
+        ' unfinished new row.
+        DataGridView3.DataSource = jidouautou1.ds.商品リスト.Copy()
         jidouautou1.Dispose()
     End Sub
     Private Sub bouyomi()

@@ -85,7 +85,13 @@ Public Class PostTests
         ds.商品リスト.WriteXml(Path.Combine(Folder, "repcome.xml"))
         Dim f As Form1 = AppHost.Start(keepFiles:=True)
         Try
-            UI(f, Sub() f.jidououtou_CheckBox.Checked = True)
+            Dim d As jidouautou = OpenDialog(Of jidouautou)(f, Sub() f.自動応答JToolStripMenuItem.PerformClick())
+            UI(d, Sub()
+                      d.CheckBox1.Checked = True
+                      d.Button1.PerformClick()
+                  End Sub)
+            WaitFor(Function() UI(f, Function() f.jidououtou_CheckBox.Checked AndAlso Application.OpenForms.OfType(Of jidouautou)().Count() = 0))
+            UI(f, Sub() Application.DoEvents())
             Connect(f, "lv300")
             WaitFor(Function() GridRows(f).Length >= 1)
             Dim no As Integer = Post("viewer-session", "lv300", "おはよう")
