@@ -114,7 +114,7 @@ Partial Class Settei
         '
         Me.TextBox1.Text = Global.My.MySettings.Default.SCOLOR
         Me.TextBox1.DataBindings.Add(New System.Windows.Forms.Binding("Text", Global.My.MySettings.Default, "SCOLOR", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
-        Me.TextBox1.Location = New System.Drawing.Point(200, 154)
+        Me.TextBox1.Location = New System.Drawing.Point(200, 130)
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.Size = New System.Drawing.Size(100, 19)
         Me.TextBox1.TabIndex = 6
