@@ -281,7 +281,8 @@ Partial Class Form1
         'lv_TextBox
         '
         Me.lv_TextBox.Name = "lv_TextBox"
-        Me.lv_TextBox.Size = New System.Drawing.Size(100, 25)
+        Me.lv_TextBox.TextBox.MinimumSize = New System.Drawing.Size(80, 0)
+        Me.lv_TextBox.Size = New System.Drawing.Size(80, 25)
         '
         'ToolStripLabel2
         '
@@ -294,7 +295,7 @@ Partial Class Form1
         Me.browser_ComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.browser_ComboBox.Items.AddRange(New Object() {"IE", "Firefox", "GoogleChrome", "Opera"})
         Me.browser_ComboBox.Name = "browser_ComboBox"
-        Me.browser_ComboBox.Size = New System.Drawing.Size(100, 25)
+        Me.browser_ComboBox.Size = New System.Drawing.Size(90, 25)
         '
         'ToolStripLabel3
         '
@@ -306,7 +307,7 @@ Partial Class Form1
         '
         Me.kako_kome_ComboBox.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.kako_kome_ComboBox.Name = "kako_kome_ComboBox"
-        Me.kako_kome_ComboBox.Size = New System.Drawing.Size(60, 25)
+        Me.kako_kome_ComboBox.Size = New System.Drawing.Size(45, 25)
         '
         'ToolStripButton1
         '
