@@ -22,16 +22,21 @@ Partial Public Class Form1
         End If
     End Sub
 
-    ''' <summary>
-    ''' The programme's player status, read with the cookies in m_cc. A failed status has no
-    ''' stream element, so the callers' lookups throw.
-    ''' </summary>
-    Private Function playerstatus() As XElement
-        Dim req As HttpWebRequest = CType(WebRequest.Create("http://live.nicovideo.jp/api/getplayerstatus?v=" & lv_TextBox.Text), HttpWebRequest)
+    ''' <summary>The site's answer at the address, read with the cookies in m_cc.</summary>
+    Private Function saito(ByVal url As String) As String
+        Dim req As HttpWebRequest = CType(WebRequest.Create(url), HttpWebRequest)
         req.CookieContainer = m_cc
         Using res As WebResponse = req.GetResponse(), sr As New StreamReader(res.GetResponseStream(), Encoding.UTF8)
-            Return XElement.Parse(sr.ReadToEnd().Replace(ChrW(65279), ""))
+            Return sr.ReadToEnd().Replace(ChrW(65279), "")
         End Using
+    End Function
+
+    ''' <summary>
+    ''' The programme's player status. A failed status has no stream element, so the callers'
+    ''' lookups throw.
+    ''' </summary>
+    Private Function playerstatus() As XElement
+        Return XElement.Parse(saito("http://live.nicovideo.jp/api/getplayerstatus?v=" & lv_TextBox.Text))
     End Function
 
     Private Shared Function unixtime(ByVal value As String) As DateTime
@@ -230,10 +235,7 @@ Partial Public Class Form1
             Dim th As XElement = yomu("<thread ")
             comentnumber = th.@last_res
             block_no = (CULng(comentnumber) + 1UL) \ 100UL
-            Dim wc As New WebClient
-            wc.Headers.Add("Cookie", m_cc.GetCookieHeader(New Uri("http://live.nicovideo.jp/")))
-            postk = wc.DownloadString(String.Format("http://live.nicovideo.jp/api/getpostkey?thread={0}&block_no={1}", thread, block_no))
-            wc.Dispose()
+            postk = saito(String.Format("http://live.nicovideo.jp/api/getpostkey?thread={0}&block_no={1}", thread, block_no))
             m_postkey = postk.Substring(postk.IndexOf("=") + 1)
             Dim vpos As Long = CLng((Now - base_time).TotalSeconds * 100)
             Dim chat As New XElement("chat", New XAttribute("thread", thread), New XAttribute("ticket", th.@ticket), New XAttribute("vpos", vpos), New XAttribute("postkey", m_postkey))

@@ -1,5 +1,17 @@
 Public Class PostTests
 
+    ''' <summary>Ticks the box, writes the text, and returns its row once the post has ended.</summary>
+    Private Shared Function Send(ByVal f As Form1, ByVal box As CheckBox, ByVal text As String) As String()
+        UI(f, Sub()
+                  box.Checked = True
+                  f.coment_TextBox.Text = text
+                  f.kakikomi_Button.PerformClick()
+              End Sub)
+        Dim row As String() = LastRow(f, text)
+        WaitFor(Function() Not UI(f, Function() f.BackgroundWorker1.IsBusy))
+        Return row
+    End Function
+
     Private Shared Function LastRow(ByVal f As Form1, ByVal text As String) As String()
         WaitFor(Function() GridRows(f).Any(Function(r) r.Contains("|" & text & "|")))
         Return GridRows(f).Last(Function(r) r.Contains("|" & text & "|")).Split("|"c)
@@ -20,30 +32,12 @@ Public Class PostTests
             Assert.Equal({"たろう", "プレミアム"}, LastRow(f, "普通です").Skip(1).Take(4).Where(Function(c, i) i <> 1 AndAlso i <> 2))
             WaitFor(Function() UI(f, Function() f.coment_TextBox.Text = "" AndAlso Not f.BackgroundWorker1.IsBusy))
 
-            UI(f, Sub()
-                      f.tokumei_CheckBox.Checked = True
-                      f.coment_TextBox.Text = "名無しです"
-                      f.kakikomi_Button.PerformClick()
-                  End Sub)
-            Dim row As String() = LastRow(f, "名無しです")
+            Dim row As String() = Send(f, f.tokumei_CheckBox, "名無しです")
             Assert.DoesNotContain(row(1), {"たろう", "1000001"})
-            WaitFor(Function() Not UI(f, Function() f.BackgroundWorker1.IsBusy))
 
-            UI(f, Sub()
-                      f.unei_CheckBox.Checked = True
-                      f.coment_TextBox.Text = "主です"
-                      f.kakikomi_Button.PerformClick()
-                  End Sub)
-            Assert.Equal("放送主", LastRow(f, "主です")(4))
-            WaitFor(Function() Not UI(f, Function() f.BackgroundWorker1.IsBusy))
+            Assert.Equal("放送主", Send(f, f.unei_CheckBox, "主です")(4))
 
-            UI(f, Sub()
-                      f.bsp_CheckBox.Checked = True
-                      f.coment_TextBox.Text = "宣伝です"
-                      f.kakikomi_Button.PerformClick()
-                  End Sub)
-            Assert.Equal("BSP", LastRow(f, "宣伝です")(4))
-            WaitFor(Function() Not UI(f, Function() f.BackgroundWorker1.IsBusy))
+            Assert.Equal("BSP", Send(f, f.bsp_CheckBox, "宣伝です")(4))
 
             UI(f, Sub()
                       f.bsp_CheckBox.Checked = False
