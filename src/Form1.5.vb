@@ -57,7 +57,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ヘルプHToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ヘルプHToolStripMenuItem1.Click
-        System.Diagnostics.Process.Start("http://help.example/")
+        burauza("http://help.example/")
     End Sub
 
     Private Sub BackgroundWorker1_RunWorkerCompleted(ByVal sender As System.Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorker1.RunWorkerCompleted

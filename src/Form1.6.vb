@@ -116,6 +116,9 @@ Partial Public Class Form1
     ''' <summary>Opens the user page of the clicked name; a nickname is mapped back to its id.</summary>
     Private Sub coment()
         Dim id As String = linkc
+        For Each de As DictionaryEntry In ht3
+            If de.Value = linkc Then linkc = de.Key : id = linkc
+        Next
         If dict2.ContainsKey(linkc) Then
             id = dict2(linkc)
         End If

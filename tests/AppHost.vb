@@ -37,8 +37,7 @@ Public Module AppHost
     End Sub
 
     ''' <summary>Starts the program and returns its main window once it is shown.</summary>
-    Public Function Start(Optional ByVal keepFiles As Boolean = False) As Form1
-        Global.My.MySettings.Default.Reset()
+    Public Function Start(Optional ByVal keepFiles As Boolean = False, Optional ByVal keepSettings As Boolean = False) As Form1
         If Not keepFiles Then
             For Each name As String In {"kote.xml", "kote_color.xml", "nglist.txt", "repcome.xml"}
                 File.Delete(Path.Combine(Folder, name))
@@ -65,7 +64,9 @@ Public Module AppHost
                      ' A new process would start without the dialogs' default instances of a previous run.
                      Global.My.MyProject.Forms.jidouautou = Nothing
                      Global.My.MyProject.Forms.bouyomichan = Nothing
-                     Call New Global.My.MyApplication().Run(New String() {})
+                     ' Reload reads the settings saved on the last close, as a new process would.
+                     If keepSettings Then Global.My.MySettings.Default.Reload() Else Global.My.MySettings.Default.Reset()
+                     Global.My.MyApplication.Main(New String() {})
                  End Sub)
         idle.WaitOne(15000)
         Return Application.OpenForms.OfType(Of Form1)().First()

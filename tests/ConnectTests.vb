@@ -27,7 +27,7 @@ Public Class ConnectTests
     End Sub
 
     <Fact>
-    Public Sub UserLink_OpensTheNicknamesUserPage()
+    Public Sub UserLink_OpensTheUserPage_OfNicknameAndKotehan()
         StartSite()
         Opener.Install()
         Cookie("Firefox", "viewer-session")
@@ -38,6 +38,10 @@ Public Class ConnectTests
             Post("viewer-session", "lv110", "リンク")
             WaitFor(Function() GridRows(f).Last().Contains("|はなこ|"))
             Dim click = GetType(Form1).GetMethod("DataGridView1_CellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            UI(f, Sub() click.Invoke(f, {f.DataGridView1, New DataGridViewCellEventArgs(1, f.DataGridView1.Rows.Count - 1)}))
+            Assert.Equal("http://www.nicovideo.jp/user/2000002", Opened())
+            Post("viewer-session", "lv110", "こてはん@はなっち")
+            WaitFor(Function() GridRows(f).Last().Contains("|はなっち|"))
             UI(f, Sub() click.Invoke(f, {f.DataGridView1, New DataGridViewCellEventArgs(1, f.DataGridView1.Rows.Count - 1)}))
             Assert.Equal("http://www.nicovideo.jp/user/2000002", Opened())
         Finally

@@ -62,4 +62,57 @@ Public Class DialogTests
             AppHost.Stop(f)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub RowMenu_Kotehan_NgAdd_NgRemove()
+        Dim f As Form1 = AppHost.Start()
+        Try
+            Receive(f, 1, "abc", "最初")
+            Dim rightClick = GetType(Form1).GetMethod("DataGridView1_CellMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            UI(f, Sub() rightClick.Invoke(f, {f.DataGridView1, New DataGridViewCellMouseEventArgs(1, 0, 0, 0, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))}))
+            Dim k As kote = OpenDialog(Of kote)(f, Sub() f.ToolStripMenuItem1.PerformClick())
+            UI(k, Sub()
+                      k.TextBox1.Text = "ねこ先輩"
+                      k.TextBox2.BackColor = Color.Pink
+                      k.Button1.PerformClick()
+                  End Sub)
+            Receive(f, 2, "abc", "二回目")
+            Assert.StartsWith("2|ねこ先輩|", GridRows(f).Last())
+            Assert.Equal(Color.Pink.Name, UI(f, Function() f.DataGridView1.Rows(1).DefaultCellStyle.BackColor.Name))
+            UI(f, Sub() rightClick.Invoke(f, {f.DataGridView1, New DataGridViewCellMouseEventArgs(1, 1, 0, 0, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))}))
+            Dim ng As nglist = OpenDialog(Of nglist)(f, Sub() f.NG登録ToolStripMenuItem.PerformClick())
+            UI(ng, Sub()
+                       ng.Button1.PerformClick()
+                       ng.Button2.PerformClick()
+                   End Sub)
+            Receive(f, 3, "abc", "見えない")
+            Assert.Equal("3||||", GridRows(f).Last())
+            Dim ng2 As nglist2 = OpenDialog(Of nglist2)(f, Sub() f.ＮＧ解除ToolStripMenuItem.PerformClick())
+            UI(ng2, Sub()
+                        ng2.ListBox1.SelectedIndex = 0
+                        ng2.Button1.PerformClick()
+                        ng2.Button2.PerformClick()
+                    End Sub)
+            Receive(f, 4, "abc", "また見える")
+            Assert.StartsWith("4|ねこ先輩|", GridRows(f).Last())
+        Finally
+            AppHost.Stop(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Help_AndTweet_OpenTheirAddresses_ProgramKeepsRunning()
+        Opener.Install()
+        Dim f As Form1 = AppHost.Start()
+        Try
+            UI(f, Sub() f.ヘルプHToolStripMenuItem1.PerformClick())
+            Assert.Equal("http://help.example/", Opened())
+            Dim t As twitter = OpenDialog(Of twitter)(f, Sub() f.Twitter投稿WToolStripMenuItem.PerformClick())
+            UI(t, Sub() t.Button1.PerformClick())
+            Assert.StartsWith("https://twitter.com/intent/tweet?text=", Opened())
+            Assert.True(UI(f, Function() f.Visible))
+        Finally
+            AppHost.Stop(f)
+        End Try
+    End Sub
 End Class

@@ -1,7 +1,7 @@
 Public Class StartTests
 
     <Fact>
-    Public Sub Start_LoadsFilesAndClosingSavesThem()
+    Public Sub Start_LoadsFilesAndClosingSavesThem_RestartKeepsSettings()
         Dim kote As String = Path.Combine(Folder, "kote.xml")
         Dim color As String = Path.Combine(Folder, "kote_color.xml")
         Dim ht As New Hashtable From {{"2000002", "はなちゃん"}}
@@ -27,5 +27,11 @@ Public Class StartTests
         End Try
         Assert.Equal("うんえい", Form1.XmlDeserialize(kote)("3000003"))
         Assert.Contains("はなちゃん", IO.File.ReadAllText(color))
+        f = AppHost.Start(keepFiles:=True, keepSettings:=True)
+        Try
+            Assert.Equal("わこつ", UI(f, Function() f.TextBox_1.Text))
+        Finally
+            AppHost.Stop(f)
+        End Try
     End Sub
 End Class

@@ -21,6 +21,10 @@ Namespace My
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)> _
     Private Shared Sub AutoSaveSettings(ByVal sender As Global.System.Object, ByVal e As Global.System.EventArgs)
         If My.Application.SaveMySettingsOnExit Then
+            ' Mono writes a setting still at its default as an empty value unless it was assigned.
+            For Each p As Global.System.Configuration.SettingsProperty In My.Settings.Properties
+                My.Settings(p.Name) = My.Settings(p.Name)
+            Next
             My.Settings.Save()
         End If
     End Sub
