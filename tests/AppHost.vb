@@ -14,6 +14,7 @@ Public Module AppHost
     Private ReadOnly runs As New Concurrent.BlockingCollection(Of Action)
     Private ReadOnly idle As New ManualResetEvent(False)
     Private ReadOnly ended As New ManualResetEvent(False)
+    Private waker As Control
 
     ''' <summary>Runs the stand-in for the site once for the whole test run.</summary>
     Public Sub StartSite()
@@ -46,6 +47,9 @@ Public Module AppHost
         ' Every start runs on the same thread: Mono's Windows Forms keeps some state per first UI thread.
         If thread Is Nothing Then
             thread = New Thread(Sub()
+                                    ' A control of this thread that outlives each run reaches its message loop.
+                                    waker = New Control()
+                                    Dim handle As IntPtr = waker.Handle
                                     AddHandler Application.Idle, Sub()
                                                                      If Application.OpenForms.OfType(Of Form1)().Any(Function(x) x.Visible) Then idle.Set()
                                                                  End Sub
@@ -85,7 +89,15 @@ Public Module AppHost
             WaitFor(Function() Not UI(f, Function() f.BackgroundWorker2.IsBusy), 5)
         End If
         UI(f, Sub() f.Close())
-        ended.WaitOne(10000)
+        ' Mono's message loop can lose its quit message when the main window is destroyed; then the
+        ' host lets go of the window and asks the loop to end again.
+        For i As Integer = 1 To 20
+            If ended.WaitOne(500) Then Exit For
+            waker.BeginInvoke(New Action(Sub()
+                                             Global.My.MyProject.Application.ApplicationContext.MainForm = Nothing
+                                             Application.ExitThread()
+                                         End Sub))
+        Next
     End Sub
 
     Public Sub UI(ByVal c As Control, ByVal action As Action)

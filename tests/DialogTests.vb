@@ -76,6 +76,7 @@ Public Class DialogTests
                       k.TextBox2.BackColor = Color.Pink
                       k.Button1.PerformClick()
                   End Sub)
+            WaitFor(Function() k.IsDisposed)
             Receive(f, 2, "abc", "二回目")
             Assert.StartsWith("2|ねこ先輩|", GridRows(f).Last())
             Assert.Equal(Color.Pink.Name, UI(f, Function() f.DataGridView1.Rows(1).DefaultCellStyle.BackColor.Name))
@@ -85,6 +86,7 @@ Public Class DialogTests
                        ng.Button1.PerformClick()
                        ng.Button2.PerformClick()
                    End Sub)
+            WaitFor(Function() ng.IsDisposed)
             Receive(f, 3, "abc", "見えない")
             Assert.Equal("3||||", GridRows(f).Last())
             Dim ng2 As nglist2 = OpenDialog(Of nglist2)(f, Sub() f.ＮＧ解除ToolStripMenuItem.PerformClick())
@@ -93,6 +95,7 @@ Public Class DialogTests
                         ng2.Button1.PerformClick()
                         ng2.Button2.PerformClick()
                     End Sub)
+            WaitFor(Function() ng2.IsDisposed)
             Receive(f, 4, "abc", "また見える")
             Assert.StartsWith("4|ねこ先輩|", GridRows(f).Last())
         Finally
