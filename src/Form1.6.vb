@@ -113,14 +113,14 @@ Partial Public Class Form1
         End Try
     End Function
 
-    ''' <summary>Opens the user page of the clicked name; a nickname is mapped back to its id.</summary>
+    ''' <summary>Opens the user page of the clicked name; a コテハン is mapped back to its name and a nickname to its id.</summary>
     Private Sub coment()
         Dim id As String = linkc
         For Each de As DictionaryEntry In ht3
-            If de.Value = linkc Then linkc = de.Key : id = linkc
+            If de.Value = linkc Then id = de.Key
         Next
-        If dict2.ContainsKey(linkc) Then
-            id = dict2(linkc)
+        If dict2.ContainsKey(id) Then
+            id = dict2(id)
         End If
         If IsDigit(id) Then
             burauza("http://www.nicovideo.jp/user/" & id)
