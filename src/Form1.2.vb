@@ -75,9 +75,13 @@ Partial Public Class Form1
 
         DataGridView1.ContextMenuStrip = ContextMenuStrip1
         Try
-            ' Both files share one Try. If the XML load fails, the binary file is never read and
-            ' Serial_Obj keeps its current value.
+            ' Each file has its own Try, so a missing or broken kote.xml does not stop the colours
+            ' from loading.
             ht3 = XmlDeserialize(fileName)
+        Catch ex As Exception
+
+        End Try
+        Try
             ' FileMode.Open throws when the file is missing. That case is swallowed like any
             ' other.
             Using fs As FileStream = New FileStream(fileName2, FileMode.Open)

@@ -25,44 +25,43 @@ Partial Public Class Form1
 
         Dim aaggh = ""
 
-        ' Only the first colour word found counts, in this order. Each Remove count is 13 plus the
-        ' length of that word, e.g. purple 13 + 6 = 19, red 13 + 3 = 16. Text shorter than the
-        ' count makes Remove throw, and this is outside the Try.
+        ' The colour word follows "/press show ". Each Remove count is 13 plus the length of that
+        ' word, e.g. purple 13 + 6 = 19, red 13 + 3 = 16.
         If commentPremium = "BSP" Then
             Dim s As String
-            If commentText Like "*purple*" Then
+            If commentText Like "/press show purple *" Then
                 s = commentText.Remove(0, 19)
                 commentText = s
                 aaggh = "purple"
-            ElseIf commentText Like "*red*" Then
+            ElseIf commentText Like "/press show red *" Then
                 s = commentText.Remove(0, 16)
                 commentText = s
                 aaggh = "red"
-            ElseIf commentText Like "*pink*" Then
+            ElseIf commentText Like "/press show pink *" Then
                 s = commentText.Remove(0, 17)
                 commentText = s
                 aaggh = "pink"
-            ElseIf commentText Like "*orange*" Then
+            ElseIf commentText Like "/press show orange *" Then
                 s = commentText.Remove(0, 19)
                 commentText = s
                 aaggh = "orange"
-            ElseIf commentText Like "*blue*" Then
+            ElseIf commentText Like "/press show blue *" Then
                 s = commentText.Remove(0, 17)
                 commentText = s
                 aaggh = "blue"
-            ElseIf commentText Like "*white*" Then
+            ElseIf commentText Like "/press show white *" Then
                 s = commentText.Remove(0, 18)
                 commentText = s
                 aaggh = "white"
-            ElseIf commentText Like "*green*" Then
+            ElseIf commentText Like "/press show green *" Then
                 s = commentText.Remove(0, 18)
                 commentText = s
                 aaggh = "green"
-            ElseIf commentText Like "*yellow*" Then
+            ElseIf commentText Like "/press show yellow *" Then
                 s = commentText.Remove(0, 19)
                 commentText = s
                 aaggh = "yellow"
-            ElseIf commentText Like "*cyan*" Then
+            ElseIf commentText Like "/press show cyan *" Then
                 s = commentText.Remove(0, 17)
                 commentText = s
                 aaggh = "cyan"
@@ -120,7 +119,7 @@ Partial Public Class Form1
                     commentText = ""
                 End If
             End If
-            If commentText Like "*font\scolor=""#00ffff"">*" Then
+            If commentText Like "*font color=""[#]00ffff"">*" Then
                 Dim s As String
                 s = commentText
                 s = s.Replace("<font color=""#00ffff"">", "")
@@ -129,25 +128,25 @@ Partial Public Class Form1
                 s = s.Replace("</font>", "")
                 commentText = s
             End If
-            If commentText Like "*/press\sshow\sred*" Then
+            If commentText Like "*/press show red*" Then
                 Dim s As String
                 s = commentText
                 s = s.Replace("/press show red ", "")
                 commentText = s
             End If
-            If commentText Like "<font\scolor=""#ff8080"">" Then
+            If commentText Like "*<font color=""[#]ff8080"">*" Then
                 Dim s As String
                 s = commentText
                 s = s.Replace("<font color=""#ff8080"">", "")
                 commentText = s
             End If
-            If commentText Like "*</font><br\s/><u></u>*" Then
+            If commentText Like "*</font><br /><u></u>*" Then
                 Dim s As String
                 s = commentText
                 s = s.Replace("</font><br /><u></u>", "")
                 commentText = s
             End If
-            If commentText Like "*nicovideo\.jp/watch/<u>*" Then
+            If commentText Like "*nicovideo.jp/watch/<u>*" Then
                 Dim s As String
                 s = commentText
                 s = s.Replace("http://www.nicovideo.jp/watch/<u>", "")
@@ -237,10 +236,10 @@ Partial Public Class Form1
                     Else
                         Me.DataGridView1.Rows.Add(commentNo, commentUserID, stime2, commentText, commentPremium)
                     End If
-                End If
-                If iyayo_CheckBox.Checked Then
-                    Dim Txt_row As Integer = Me.DataGridView1.Rows.Count - 1
-                    Me.DataGridView1.Item(3, Txt_row).Style.ForeColor = Color.Gray
+                    If iyayo_CheckBox.Checked Then
+                        Dim Txt_row As Integer = Me.DataGridView1.Rows.Count - 1
+                        Me.DataGridView1.Item(3, Txt_row).Style.ForeColor = Color.Gray
+                    End If
                 End If
 
                 usid = ""
@@ -394,9 +393,11 @@ a:
             syoken.Add(commentUserID)
             If syoken_CheckBox.Checked = True Then
                 Dim okgreen As Integer = Me.DataGridView1.Rows.Count - 1
-                ' TextBox2 must hold a colour string ColorConverter accepts; otherwise this throws
-                ' outside the Try.
-                Me.DataGridView1(0, okgreen).Style.ForeColor = New ColorConverter().ConvertFromString(TextBox2.Text)
+                ' A colour string that ColorConverter does not accept leaves the number uncoloured.
+                Try
+                    Me.DataGridView1(0, okgreen).Style.ForeColor = New ColorConverter().ConvertFromString(TextBox2.Text)
+                Catch ex As Exception
+                End Try
             End If
         End If
 
@@ -408,14 +409,13 @@ a:
         If unei_CheckBox.Enabled = True Then
             If jidououtou_CheckBox.Checked = True Then
                 Dim d As Integer = 0 'カウンタ変数を初期化
-                ' Looks for the comment text inside each keyword cell, not the other way round,
-                ' and stops at the first row that contains it. An empty comment matches the first
-                ' row because InStr returns 1 for an empty search string. The reply goes to
-                ' uneikome through jicome, comeno and jikakunin.
+                ' Looks for each keyword cell inside the comment text and stops at the first row
+                ' whose keyword it contains. The reply goes to uneikome through jicome, comeno and
+                ' jikakunin.
                 Do Until (d > DataGridView3.RowCount - 1)
                     Dim dai1 As String
                     dai1 = DataGridView3.Item(0, d).Value
-                    Dim koe As Integer = InStr(dai1, commentText)
+                    Dim koe As Integer = InStr(commentText, dai1)
                     If koe <> 0 Then
                         jicome = DataGridView3.Item(1, d).Value
                         comeno = commentNo
@@ -457,6 +457,8 @@ a:
     ''' auto-reply or reading aloud.
     ''' </summary>
     Public Sub test2()
+        ' No user page is read for a past comment. This local keeps usid, which the live reader
+        ' sets meanwhile for its own comment, out of test2.
         ' test2 never reads teishi, so a past comment containing disconnect makes the next test
         ' call skip Timer2.Start.
         If commentText2 Like "*disconnect*" Then
@@ -467,39 +469,39 @@ a:
 
         If commentPremium2 = "BSP" Then
             Dim s As String
-            If commentText2 Like "*purple*" Then
+            If commentText2 Like "/press show purple *" Then
                 s = commentText2.Remove(0, 19)
                 commentText2 = s
                 aaggh = "purple"
-            ElseIf commentText2 Like "*red*" Then
+            ElseIf commentText2 Like "/press show red *" Then
                 s = commentText2.Remove(0, 16)
                 commentText2 = s
                 aaggh = "red"
-            ElseIf commentText2 Like "*pink*" Then
+            ElseIf commentText2 Like "/press show pink *" Then
                 s = commentText2.Remove(0, 17)
                 commentText2 = s
                 aaggh = "pink"
-            ElseIf commentText2 Like "*orange*" Then
+            ElseIf commentText2 Like "/press show orange *" Then
                 s = commentText2.Remove(0, 19)
                 commentText2 = s
                 aaggh = "orange"
-            ElseIf commentText2 Like "*blue*" Then
+            ElseIf commentText2 Like "/press show blue *" Then
                 s = commentText2.Remove(0, 17)
                 commentText2 = s
                 aaggh = "blue"
-            ElseIf commentText2 Like "*white*" Then
+            ElseIf commentText2 Like "/press show white *" Then
                 s = commentText2.Remove(0, 18)
                 commentText2 = s
                 aaggh = "white"
-            ElseIf commentText2 Like "*green*" Then
+            ElseIf commentText2 Like "/press show green *" Then
                 s = commentText2.Remove(0, 18)
                 commentText2 = s
                 aaggh = "green"
-            ElseIf commentText2 Like "*yellow*" Then
+            ElseIf commentText2 Like "/press show yellow *" Then
                 s = commentText2.Remove(0, 19)
                 commentText2 = s
                 aaggh = "yellow"
-            ElseIf commentText2 Like "*cyan*" Then
+            ElseIf commentText2 Like "/press show cyan *" Then
                 s = commentText2.Remove(0, 17)
                 commentText2 = s
                 aaggh = "cyan"
@@ -535,7 +537,7 @@ a:
                     commentText2 = ""
                 End If
             End If
-            If commentText2 Like "*font\scolor=""#00ffff"">*" Then
+            If commentText2 Like "*font color=""[#]00ffff"">*" Then
                 Dim s As String
                 s = commentText2
                 s = s.Replace("<font color=""#00ffff"">", "")
@@ -544,25 +546,25 @@ a:
                 s = s.Replace("</font>", "")
                 commentText2 = s
             End If
-            If commentText2 Like "*/press\sshow\sred*" Then
+            If commentText2 Like "*/press show red*" Then
                 Dim s As String
                 s = commentText2
                 s = s.Replace("/press show red ", "")
                 commentText2 = s
             End If
-            If commentText2 Like "<font\scolor=""#ff8080"">" Then
+            If commentText2 Like "*<font color=""[#]ff8080"">*" Then
                 Dim s As String
                 s = commentText2
                 s = s.Replace("<font color=""#ff8080"">", "")
                 commentText2 = s
             End If
-            If commentText2 Like "*</font><br\s/><u></u>*" Then
+            If commentText2 Like "*</font><br /><u></u>*" Then
                 Dim s As String
                 s = commentText2
                 s = s.Replace("</font><br /><u></u>", "")
                 commentText2 = s
             End If
-            If commentText2 Like "*nicovideo\.jp/watch/<u>*" Then
+            If commentText2 Like "*nicovideo.jp/watch/<u>*" Then
                 Dim s As String
                 s = commentText2
                 s = s.Replace("http://www.nicovideo.jp/watch/<u>", "")
@@ -661,12 +663,12 @@ a:
 
         Try
             ' dgv2 counts past comments handled. With 300 in the first live row the bar hides
-            ' after the 296th, or after the 981st regardless. Value above Maximum throws, as does
-            ' an empty DataGridView1, and either shows the message box.
+            ' after the 296th, or after the 981st regardless. The bar stays full once dgv2 passes
+            ' that number. An empty DataGridView1 throws and shows the message box.
             dgv2 = dgv2 + 1
             search2 = DataGridView1.Item(0, 0).Value
             ProgressBar1.Maximum = search2
-            ProgressBar1.Value = dgv2
+            ProgressBar1.Value = Math.Min(dgv2, search2)
             If dgv2 > search2 - 5 Or dgv2 > 980 Then
                 ProgressBar1.Visible = False
             End If

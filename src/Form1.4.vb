@@ -30,7 +30,8 @@ Partial Public Class Form1
         Dim thread_id As XName = ns.GetName("thread")
         Dim port_name As XName = ns.GetName("port")
         Dim addres As XName = ns.GetName("addr")
-        Dim cookie As System.Net.Cookie = Nothing
+        ' Static keeps the cookie for a later start of this worker without a stop in between.
+        Static cookie As System.Net.Cookie
         Try
 
             ' The cookie is read only while Get_cookie2 is 0. It is set to 1 below, and the stop
@@ -75,8 +76,10 @@ Partial Public Class Form1
             maxnowatch = String.Format("{0:#,0} ", watshoncount)
             Dim maxcomment As String
             maxcomment = String.Format("{0:#,0} ", comnencount)
-            ToolStripStatusLabel4.Text = maxnowatch
-            ToolStripStatusLabel6.Text = maxcomment
+            Me.Invoke(Sub()
+                          ToolStripStatusLabel4.Text = maxnowatch
+                          ToolStripStatusLabel6.Text = maxcomment
+                      End Sub)
             Dim Yu As String = ""
 
             Dim bew As Integer
@@ -109,20 +112,24 @@ Partial Public Class Form1
             ns2.Write(sendBytes, 0, sendBytes.Length)
 
             'サーバーから送られたデータを受信する
+            ' One decoder for the whole connection keeps the bytes of a character split across two
+            ' reads until the rest arrives.
+            Dim dec As System.Text.Decoder = System.Text.Encoding.UTF8.GetDecoder()
             Do
                 ' New Byte(2048) gives an upper bound of 2048, which is 2049 bytes.
                 Dim resBytes As Byte() = New Byte(2048) {}
                 Dim resSize As Integer = ns2.Read(resBytes, 0, resBytes.Length)
                 '受信したデータが0バイトの時は、切断されたと判断
                 If resSize = 0 Then
+                    tc.Close()
                     Exit Sub
                 End If
 
                 '受信したデータを文字列に変換
-                Dim resMsg As String = System.Text.Encoding.UTF8.GetString(resBytes)
+                Dim chars As Char() = New Char(resSize) {}
+                Dim resMsg As String = New String(chars, 0, dec.GetChars(resBytes, 0, resSize, chars, 0))
                 ' A piece held over from the previous read is put in front, so a chat split across
-                ' two reads is joined again. The whole 2049-byte buffer is decoded, and the unused
-                ' tail becomes null characters that the split below drops as empty entries.
+                ' two reads is joined again.
                 resMsg = Yu + resMsg
                 Yu = ""
                 'This protocol is end with null, so use split.
@@ -153,6 +160,7 @@ Partial Public Class Form1
                     Exit Sub
                 End If
                 If Me.BackgroundWorker2.CancellationPending Then
+                    tc.Close()
                     e.Cancel = True
                     Return
                 End If
@@ -256,7 +264,8 @@ Partial Public Class Form1
     End Sub
 
     Private Sub DataGridView1_CellMouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridView1.CellMouseDown
-        If e.Button = System.Windows.Forms.MouseButtons.Right Then
+        ' A right-click on a column header has row index -1 and selects nothing.
+        If e.Button = System.Windows.Forms.MouseButtons.Right AndAlso e.RowIndex >= 0 Then
 
             ' Right-click leaves exactly one row selected, so the copy menu acts on the row under
             ' the cursor.
@@ -275,8 +284,8 @@ Partial Public Class Form1
     End Sub
     ''' <summary>
     ''' Same flow as BackgroundWorker2 but for past comments. It always re-reads the cookie, always
-    ''' asks for res_from -1000 and hands chats to OnReceiveChat2. It never checks
-    ''' CancellationPending, so only the two flags below stop it.
+    ''' asks for res_from -1000 and hands chats to OnReceiveChat2. The two flags below or the stop
+    ''' button's CancelAsync stop it.
     ''' </summary>
     Private Sub BackgroundWorker3_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker3.DoWork
         Dim comentcount As String
@@ -323,8 +332,10 @@ Partial Public Class Form1
             maxnowatch = String.Format("{0:#,0} ", watshoncount)
             comentcount = String.Format("{0:#,0} ", comnencount)
 
-            ToolStripStatusLabel4.Text = maxnowatch
-            ToolStripStatusLabel6.Text = comentcount
+            Me.Invoke(Sub()
+                          ToolStripStatusLabel4.Text = maxnowatch
+                          ToolStripStatusLabel6.Text = comentcount
+                      End Sub)
             Dim Yu As String = ""
 
             Dim hu As String
@@ -343,16 +354,19 @@ Partial Public Class Form1
             ns2.Write(sendBytes, 0, sendBytes.Length)
 
             'サーバーから送られたデータを受信する
+            Dim dec As System.Text.Decoder = System.Text.Encoding.UTF8.GetDecoder()
             Do
                 Dim resBytes As Byte() = New Byte(2048) {}
                 Dim resSize As Integer = ns2.Read(resBytes, 0, resBytes.Length)
                 '受信したデータが0バイトの時は、切断されたと判断
                 If resSize = 0 Then
+                    tc.Close()
                     Exit Sub
                 End If
 
                 '受信したデータを文字列に変換
-                Dim resMsg As String = System.Text.Encoding.UTF8.GetString(resBytes)
+                Dim chars As Char() = New Char(resSize) {}
+                Dim resMsg As String = New String(chars, 0, dec.GetChars(resBytes, 0, resSize, chars, 0))
                 resMsg = Yu + resMsg
                 Yu = ""
                 'This protocol is end with null, so use split.
@@ -386,6 +400,12 @@ Partial Public Class Form1
                     ns2.Close()
                     e.Cancel = True
                     Exit Sub
+                End If
+                ' teishi is shared with the live reader, which may have reset it first.
+                If Me.BackgroundWorker3.CancellationPending Then
+                    tc.Close()
+                    e.Cancel = True
+                    Return
                 End If
             Loop While ns2.CanRead
         Catch ix As Exception
@@ -454,9 +474,10 @@ Partial Public Class Form1
 
             chikuranForm.Show()
         Else
-            ' Closes whatever form is at index 1 of Application.OpenForms. The chikuran window
-            ' opened above is the one expected there.
-            Application.OpenForms(1).Close()
+            ' Closes the chikuran windows still open, whichever other windows are open too.
+            For Each chikuranForm As chikuran In Application.OpenForms.OfType(Of chikuran)().ToArray()
+                chikuranForm.Close()
+            Next
         End If
     End Sub
 
@@ -687,12 +708,11 @@ Partial Public Class Form1
         Dim serializer As New XmlSerializer( _
             GetType(DictionaryEntry()))
         'ファイルを開く
-        Dim fs As New FileStream(fileName, FileMode.Open)
-        'XMLファイルから読み込み、逆シリアル化する
-        Dim ary As DictionaryEntry() = _
-            CType(serializer.Deserialize(fs), DictionaryEntry())
-        '閉じる
-        fs.Close()
+        Dim ary As DictionaryEntry()
+        Using fs As New FileStream(fileName, FileMode.Open)
+            'XMLファイルから読み込み、逆シリアル化する
+            ary = CType(serializer.Deserialize(fs), DictionaryEntry())
+        End Using
 
         Dim ht As Hashtable = ConvertArrayToHashtable(ary)
 

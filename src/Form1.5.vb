@@ -123,17 +123,16 @@ Partial Public Class Form1
         End If
         Dim uneicome As String = ""
         If jikakunin = 0 Then
-            uneicome = "http://watch.live.nicovideo.jp/api/broadcast/" & (lv_TextBox.Text) & "?body=" & (comtext) & "&token=" & (TEXT4)
+            uneicome = "http://watch.live.nicovideo.jp/api/broadcast/" & (lv_TextBox.Text) & "?body=" & Uri.EscapeDataString(comtext) & "&token=" & (TEXT4)
 
         Else
             ' Reply form: comeno "12" and jicome "hello" give the body ">>12さん hello".
-            uneicome = "http://watch.live.nicovideo.jp/api/broadcast/" & (lv_TextBox.Text) & "?body=" & ">>" & comeno & "さん " & jicome & "&token=" & (TEXT4)
+            uneicome = "http://watch.live.nicovideo.jp/api/broadcast/" & (lv_TextBox.Text) & "?body=" & Uri.EscapeDataString(">>" & comeno & "さん " & jicome) & "&token=" & (TEXT4)
             jicome = 0
             ' The reply target is cleared after use. jikakunin itself is left unchanged here.
             comeno = ""
         End If
-        ' String.Format with no arguments still parses braces, so a body containing { or } throws
-        ' FormatException.
+        ' The body is escaped above, so no brace of it reaches String.Format.
         Dim urlwww As String = String.Format(uneicome)
 
         Dim req3 As HttpWebRequest
@@ -171,27 +170,26 @@ Partial Public Class Form1
         jidouautou1.Dispose()
     End Sub
     Private Sub bouyomi()
-        Dim bcc As New FNF.Utility.BouyomiChanClient()
-        ' If either label holds "0", the default voice is used. Otherwise all four labels must
-        ' parse as integers or Integer.Parse throws.
-        If bou_Label.Text = "0" Or bouyomichan.combo_Label.Text = "0" Then
-            bcc.AddTalkTask(commentText)
-        Else
-            Dim vo1 As Integer
-            Dim vo2 As Integer
-            Dim vo3 As Integer
-            Dim vo4 As Integer
-
-            vo1 = Integer.Parse(bou_Label.Text)
-            vo2 = Integer.Parse(bou_Label2.Text)
-            vo3 = Integer.Parse(bou_Label3.Text)
-            vo4 = Integer.Parse(bou_Label4.Text)
-            ' vo1 is cast to the voice type. The other three values are passed by position.
-            bcc.AddTalkTask(commentText, vo2, vo3, vo4, CType(vo1, FNF.Utility.VoiceType))
-        End If
-
         ' A new client is created and disposed for every comment read aloud.
-        bcc.Dispose()
+        Using bcc As New FNF.Utility.BouyomiChanClient()
+            ' If either label holds "0", the default voice is used. Otherwise all four labels must
+            ' parse as integers or Integer.Parse throws.
+            If bou_Label.Text = "0" Or bouyomichan.combo_Label.Text = "0" Then
+                bcc.AddTalkTask(commentText)
+            Else
+                Dim vo1 As Integer
+                Dim vo2 As Integer
+                Dim vo3 As Integer
+                Dim vo4 As Integer
+
+                vo1 = Integer.Parse(bou_Label.Text)
+                vo2 = Integer.Parse(bou_Label2.Text)
+                vo3 = Integer.Parse(bou_Label3.Text)
+                vo4 = Integer.Parse(bou_Label4.Text)
+                ' vo1 is cast to the voice type. The other three values are passed by position.
+                bcc.AddTalkTask(commentText, vo2, vo3, vo4, CType(vo1, FNF.Utility.VoiceType))
+            End If
+        End Using
     End Sub
 
     Private Sub 棒読みちゃん設定ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 棒読みちゃん設定ToolStripMenuItem.Click
@@ -214,8 +212,8 @@ Partial Public Class Form1
     Private Sub lv_TextBox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lv_TextBox.Click
     End Sub
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
-        ' Any exception is swallowed, so a failure in co or housou_jyouhou silently skips the
-        ' worker and timer starts that follow.
+        ' A network failure in co or housou_jyouhou is shown; any other exception is swallowed.
+        ' Either skips the worker and timer starts that follow.
         Try
             If DataGridView1.Rows.Count > 0 Then
                 Dim i As Integer
@@ -232,6 +230,8 @@ Partial Public Class Form1
             housou_jyouhou()
             BackgroundWorker2.RunWorkerAsync()
             rai_ruu_Timer.Start()
+        Catch ex As WebException
+            MsgBox("番組情報の取得中に何らかのエラーが発生しました。")
         Catch ex As Exception
         End Try
     End Sub
@@ -344,8 +344,10 @@ Public Class xHashTable
         Dim keyString As String = String.Empty
         Dim valueString As String = String.Empty
         ' The key comes from the Entry start tag and the value from its text, and the pair is
-        ' added at the Entry end tag.
-        While reader.Read()
+        ' added at the Entry end tag. Reading stops at this table's own end element.
+        Dim depth As Integer = reader.Depth
+        Dim empty As Boolean = reader.IsEmptyElement
+        While reader.Read() AndAlso reader.Depth > depth
             Select Case reader.NodeType
                 Case XmlNodeType.Element
                     ' A self-closing Entry has no EndElement, so it is never added.
@@ -364,6 +366,7 @@ Public Class xHashTable
                     End If
             End Select
         End While
+        If Not empty Then reader.Read()
     End Sub
 
     Public Sub WriteXml(ByVal writer As System.Xml.XmlWriter) _

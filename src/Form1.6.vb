@@ -198,7 +198,7 @@ Partial Public Class Form1
                 End If
             End If
             If sentaku = 0 Then
-                coment_TextBox.Text = ""
+                Me.Invoke(Sub() coment_TextBox.Text = "")
             End If
         Catch ex As Exception
             MsgBox("コメント送信中に何らかのエラーが発生しました。")

@@ -142,10 +142,11 @@ Public Class Frm_View
             ' second, and three for milliseconds.
             frm.Text = String.Format("{0:D4}{1:D2}{2:D2}{3:D2}{4:D2}{5:D2}{6:D3}", day.Year, day.Month, day.Day, day.Hour, day.Minute, day.Second, day.Millisecond)
 
-            Marshal.FreeHGlobal(pDib)
-
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            ' Freed also when the capture fails after the buffer was allocated.
+            Marshal.FreeHGlobal(pDib)
         End Try
     End Sub
 

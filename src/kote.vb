@@ -119,13 +119,13 @@ Public Class kote
 
         Dim serializer As New XmlSerializer(GetType(DictionaryEntry()))
         'ファイルを開く
-        Dim fs As New System.IO.FileStream(fileName,
+        Dim ary As DictionaryEntry()
+        Using fs As New System.IO.FileStream(fileName,
             System.IO.FileMode.Open)
-        '逆シリアル化し、読み込む
-        Dim ary As DictionaryEntry() = DirectCast(serializer.Deserialize(fs),
-            DictionaryEntry())
-        '閉じる
-        fs.Close()
+            '逆シリアル化し、読み込む
+            ary = DirectCast(serializer.Deserialize(fs),
+                DictionaryEntry())
+        End Using
         'Hashtableに変換
         Dim ht As Hashtable = ConvertArrayToHashtable(ary)
         Return ht
@@ -133,10 +133,12 @@ Public Class kote
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
         Try
-            Dim midasi As String = dict(kote_Label.Text)
+            ' The label shows the name of the row: the id, or the nickname that dict is keyed by.
+            Dim namae As String = If(Form1.ht3(kote_Label.Text), kote_Label.Text)
+            Dim midasi As String = If(Form1.ht3.ContainsKey(kote_Label.Text), kote_Label.Text, dict(namae))
             ' Any failure here shows a message and returns before the file is saved.
             Form1.ht3.Remove(midasi)
-            dict.Remove(kote_Label.Text)
+            dict.Remove(namae)
         Catch ex As Exception
             MsgBox("エラーが起こり削除できませんでした。")
             Return
@@ -153,7 +155,7 @@ Public Class kote
         'ユーザー設定ボタンを使用できないようにする
         cd.AllowFullOpen = False
         '初期の色を設定する
-        cd.Color = TextBox1.BackColor
+        cd.Color = TextBox2.BackColor
         cd.FullOpen = True
         cd.AnyColor = True
         'Solidの色だけを表示する

@@ -48,7 +48,9 @@ Public Class nglist
             Loop
             sr.Close()
         Catch ex As Exception
-
+            ' The dialog stays open with the entries, so the user can try again.
+            MsgBox("エラーが起こり保存できませんでした。")
+            Return
         End Try
         Me.Close()
     End Sub

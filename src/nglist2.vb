@@ -64,7 +64,7 @@ Public Class nglist2
             objStreamReader.Close()
 
         Catch ex As Exception
-
+            MsgBox("エラーが起こり保存できませんでした。")
         End Try
 
     End Sub

@@ -22,7 +22,15 @@ Public Module AppHost
         site = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" {1}", Path.Combine(Folder, "Site.exe"), Port)) With {.UseShellExecute = False, .RedirectStandardOutput = True})
         site.StandardOutput.ReadLine()
         Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:" & Port)
-        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() site.Kill()
+        Dim p As Process = site
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() If Not p.HasExited Then p.Kill()
+    End Sub
+
+    ''' <summary>Takes the site down, closing its connections; StartSite brings it back.</summary>
+    Public Sub StopSite()
+        site.Kill()
+        site.WaitForExit()
+        site = Nothing
     End Sub
 
     ''' <summary>Writes the chosen browser's cookie file with the session of a user of site.xml.</summary>

@@ -21,6 +21,32 @@ Public Class ConnectTests
             Assert.Equal({no.ToString(), "はなこ", "テストです", ""}, {row(0), row(1), row(3), row(4)})
             Assert.Matches("^\d\d:\d\d:\d\d$", row(2))
             Assert.IsAssignableFrom(Of Image)(UI(f, Function() f.DataGridView1.Rows(f.DataGridView1.Rows.Count - 1).Cells(5).Value))
+            ' Long enough for several reads of the socket, so characters fall across their ends.
+            Dim nagai As String = New String("あ"c, 700) & "a" & New String("い"c, 800)
+            no = Post("viewer-session", "lv100", nagai)
+            WaitFor(Function() GridRows(f).Any(Function(r) r.StartsWith(no & "|")))
+            Assert.Equal(nagai, GridRows(f).Last().Split("|"c)(3))
+        Finally
+            AppHost.Stop(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SiteDown_ShowsMessage_ThenConnectsAgainWithoutStop()
+        StartSite()
+        Cookie("Firefox", "viewer-session")
+        Dim f As Form1 = AppHost.Start()
+        Try
+            Connect(f, "lv100")
+            WaitFor(Function() GridRows(f).Length >= 1)
+            StopSite()
+            WaitFor(Function() Not UI(f, Function() f.BackgroundWorker2.IsBusy))
+            f.BeginInvoke(Sub() f.ToolStripButton1.PerformClick())
+            Assert.Equal("番組情報の取得中に何らかのエラーが発生しました。", CloseMessage())
+            StartSite()
+            Connect(f, "lv100")
+            Dim no As Integer = Post("viewer-session", "lv100", "戻りました")
+            WaitFor(Function() GridRows(f).Any(Function(r) r.StartsWith(no & "|")))
         Finally
             AppHost.Stop(f)
         End Try

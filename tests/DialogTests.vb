@@ -69,6 +69,8 @@ Public Class DialogTests
         Try
             Receive(f, 1, "abc", "最初")
             Dim rightClick = GetType(Form1).GetMethod("DataGridView1_CellMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            ' A right-click on the column header selects no row.
+            UI(f, Sub() rightClick.Invoke(f, {f.DataGridView1, New DataGridViewCellMouseEventArgs(1, -1, 0, 0, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))}))
             UI(f, Sub() rightClick.Invoke(f, {f.DataGridView1, New DataGridViewCellMouseEventArgs(1, 0, 0, 0, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))}))
             Dim k As kote = OpenDialog(Of kote)(f, Sub() f.ToolStripMenuItem1.PerformClick())
             UI(k, Sub()
@@ -98,6 +100,29 @@ Public Class DialogTests
             WaitFor(Function() ng2.IsDisposed)
             Receive(f, 4, "abc", "また見える")
             Assert.StartsWith("4|ねこ先輩|", GridRows(f).Last())
+            ' The first row still shows the id; its コテハン is deleted from there.
+            UI(f, Sub() rightClick.Invoke(f, {f.DataGridView1, New DataGridViewCellMouseEventArgs(1, 0, 0, 0, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))}))
+            k = OpenDialog(Of kote)(f, Sub() f.ToolStripMenuItem1.PerformClick())
+            k.BeginInvoke(Sub() k.Button3.PerformClick())
+            WaitFor(Function() k.IsDisposed)
+            Receive(f, 5, "abc", "名前に戻る")
+            Assert.StartsWith("5|abc|", GridRows(f).Last())
+        Finally
+            AppHost.Stop(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Chikuran_UncheckClosesItsWindow_NotAnother()
+        Dim f As Form1 = AppHost.Start()
+        Try
+            UI(f, Sub()
+                      f.ToolStripButton4.PerformClick()
+                      f.CheckBox1.Checked = True
+                      f.CheckBox1.Checked = False
+                  End Sub)
+            Assert.Empty(Application.OpenForms.OfType(Of chikuran)())
+            Assert.Single(Application.OpenForms.OfType(Of wakutori)())
         Finally
             AppHost.Stop(f)
         End Try

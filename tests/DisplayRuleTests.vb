@@ -29,12 +29,16 @@ Public Class DisplayRuleTests
         Dim f As Form1 = AppHost.Start()
         Try
             Receive(f, 1, "a1", "最初")
-            UI(f, Sub() f.iyayo_CheckBox.Checked = True)
-            Receive(f, 2, "anon184", "名無し", mail:="184")
+            UI(f, Sub()
+                      f.iyayo_CheckBox.Checked = True
+                      f.iyayohihyouji_CheckBox.Checked = True
+                  End Sub)
+            Receive(f, 2, "anon184", "隠れる", mail:="184")
+            Assert.Equal(1, GridRows(f).Length)
+            Assert.NotEqual(Color.Gray, Cell(f, 3).ForeColor)
+            UI(f, Sub() f.iyayohihyouji_CheckBox.Checked = False)
+            Receive(f, 3, "anon184", "名無し", mail:="184")
             Assert.Equal(Color.Gray, Cell(f, 3).ForeColor)
-            UI(f, Sub() f.iyayohihyouji_CheckBox.Checked = True)
-            Receive(f, 3, "anon184", "隠れる", mail:="184")
-            Assert.Equal(2, GridRows(f).Length)
         Finally
             AppHost.Stop(f)
         End Try
@@ -53,13 +57,19 @@ Public Class DisplayRuleTests
             Assert.Equal(Color.Red, Cell(f, 0).ForeColor)
             Receive(f, 3, "u1", "二回目")
             Assert.NotEqual(Color.Red, Cell(f, 0).ForeColor)
-            Receive(f, 4, "owner", "お知らせ", premium:="3")
+            UI(f, Sub() f.TextBox2.Text = "Re")
+            Receive(f, 4, "u2", "色の名前が途中")
+            Receive(f, 5, "owner", "お知らせ", premium:="3")
             Assert.Equal({"放送主", Color.OrangeRed.Name}, {GridRows(f).Last().Split("|"c)(4), Cell(f, 3).ForeColor.Name})
-            Receive(f, 5, "system", "運営からのお知らせ", premium:="2")
+            Receive(f, 6, "system", "運営からのお知らせ", premium:="2")
             Assert.Equal({"運営", Color.Red.Name}, {GridRows(f).Last().Split("|"c)(4), Cell(f, 3).ForeColor.Name})
-            Receive(f, 6, "owner", "/press show blue 宣伝です", premium:="3")
-            Assert.Equal("6|owner|" & DateTimeOffset.FromUnixTimeSeconds(1700000000).LocalDateTime.ToString("HH:mm:ss") & "|宣伝です|BSP", GridRows(f).Last())
+            Receive(f, 7, "owner", "/press show blue 宣伝です", premium:="3")
+            Assert.Equal("7|owner|" & DateTimeOffset.FromUnixTimeSeconds(1700000000).LocalDateTime.ToString("HH:mm:ss") & "|宣伝です|BSP", GridRows(f).Last())
             Assert.Equal({Color.Blue, Color.LightBlue}, {Cell(f, 3).ForeColor, Cell(f, 3).BackColor})
+            Receive(f, 8, "owner", "/press show white Tired? Buy now", premium:="3")
+            Assert.Equal({"Tired? Buy now", Color.White.Name}, {GridRows(f).Last().Split("|"c)(3), Cell(f, 3).ForeColor.Name})
+            Receive(f, 9, "owner", "<font color=""#00ffff"">お知らせ</font>", premium:="3")
+            Assert.Equal("お知らせ", GridRows(f).Last().Split("|"c)(3))
         Finally
             AppHost.Stop(f)
         End Try

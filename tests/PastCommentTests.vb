@@ -4,6 +4,7 @@ Public Class PastCommentTests
     Public Sub PastLog_FillsSecondGridInOrder_AndHidesAgain()
         StartSite()
         Cookie("Firefox", "viewer-session")
+        Broadcast("lv400", "<font color=""#00ffff"">お知らせ</font>")
         For i As Integer = 1 To 4
             Post("staff-session", "lv400", "過去" & i)
         Next
@@ -14,10 +15,30 @@ Public Class PastCommentTests
             UI(f, Sub() f.過去ログ取得LToolStripMenuItem.PerformClick())
             WaitFor(Function() UI(f, Function() f.DataGridView2.DataSource IsNot Nothing))
             Dim past As String() = UI(f, Function() f.DataGridView2.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value) & CStr(r.Cells(3).Value)).ToArray())
-            Assert.Equal({"1こんばんは", "2過去1", "3過去2"}, past.Take(3))
+            Assert.Equal({"1こんばんは", "2お知らせ", "3過去1", "4過去2"}, past.Take(4))
             Assert.True(UI(f, Function() f.DataGridView2.Visible))
             UI(f, Sub() f.過去ログ取得LToolStripMenuItem.PerformClick())
             Assert.False(UI(f, Function() f.DataGridView2.Visible))
+        Finally
+            AppHost.Stop(f)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Stop_EndsLiveAndPastReaders()
+        StartSite()
+        Cookie("Firefox", "viewer-session")
+        Dim f As Form1 = AppHost.Start()
+        Try
+            Connect(f, "lv410")
+            WaitFor(Function() GridRows(f).Length >= 1)
+            UI(f, Sub() f.過去ログ取得LToolStripMenuItem.PerformClick())
+            ' The bar hides once the first past comment is in; the reader then waits for more.
+            WaitFor(Function() UI(f, Function() Not f.ProgressBar1.Visible AndAlso f.BackgroundWorker3.IsBusy))
+            UI(f, Sub() f.ToolStripButton2.PerformClick())
+            ' An anonymous comment reaches the live reader's rules first, with no user page to read.
+            Post("viewer-session", "lv410", "おやすみ", "184")
+            WaitFor(Function() Not UI(f, Function() f.BackgroundWorker2.IsBusy OrElse f.BackgroundWorker3.IsBusy), 5)
         Finally
             AppHost.Stop(f)
         End Try

@@ -35,7 +35,7 @@ Public Class PostTests
             Dim row As String() = Send(f, f.tokumei_CheckBox, "名無しです")
             Assert.DoesNotContain(row(1), {"たろう", "1000001"})
 
-            Assert.Equal("放送主", Send(f, f.unei_CheckBox, "主です")(4))
+            Assert.Equal("放送主", Send(f, f.unei_CheckBox, "主です {笑} 1+1=2 & 100% #1")(4))
 
             Assert.Equal("BSP", Send(f, f.bsp_CheckBox, "宣伝です")(4))
 
@@ -75,7 +75,7 @@ Public Class PostTests
         StartSite()
         Cookie("Firefox", "owner-session")
         Dim ds As New DataSet1
-        ds.商品リスト.Rows.Add("おはようございます", "おはよう！")
+        ds.商品リスト.Rows.Add("おはよう", "おはよう！")
         ds.商品リスト.WriteXml(Path.Combine(Folder, "repcome.xml"))
         Dim f As Form1 = AppHost.Start(keepFiles:=True)
         Try
@@ -88,7 +88,7 @@ Public Class PostTests
             UI(f, Sub() Application.DoEvents())
             Connect(f, "lv300")
             WaitFor(Function() GridRows(f).Length >= 1)
-            Dim no As Integer = Post("viewer-session", "lv300", "おはよう")
+            Dim no As Integer = Post("viewer-session", "lv300", "みなさんおはよう")
             Assert.Equal("放送主", LastRow(f, ">>" & no & "さん おはよう！")(4))
         Finally
             AppHost.Stop(f)

@@ -34,4 +34,15 @@ Public Class StartTests
             AppHost.Stop(f)
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ColourTable_ReadsOnlyItsOwnElement()
+        Using r As Xml.XmlReader = Xml.XmlReader.Create(New StringReader("<a><xHashTable><Entry key=""k"">Pink</Entry></xHashTable><b>次</b></a>"))
+            r.ReadToDescendant("xHashTable")
+            Dim t As New xHashTable
+            t.ReadXml(r)
+            Assert.Equal("Pink", t("k"))
+            Assert.Equal("b", r.Name)
+        End Using
+    End Sub
 End Class

@@ -291,7 +291,7 @@ Public Module Site
                 text = "<?xml version=""1.0"" encoding=""utf-8""?><editstream status=""fail""><error><code>" & If(user Is Nothing, "notlogin", "notitle") & "</code></error></editstream>"
             Else
                 SyncLock gate
-                    Dim prog As New Programme With {.Id = "lv" & (100 + programmes.Count), .Title = form("title"), .Owner = user.Id,
+                    Dim prog As New Programme With {.Id = "lv" & (1000 + programmes.Count), .Title = form("title"), .Owner = user.Id,
                                                     .Thread = 5001 + programmes.Count, .StartTime = UnixNow(), .EndTime = UnixNow() + 30 * 60}
                     programmes.Add(prog)
                     text = String.Format("<?xml version=""1.0"" encoding=""utf-8""?><editstream status=""ok""><id>{0}</id><category>{1}</category></editstream>", prog.Id, SecurityElementEscape(form("category")))
