@@ -755,6 +755,9 @@ Partial Public Class Form1
 
             ' The past-log worker starts only once until the stop button sets one back to 0.
             If one = 0 Then
+                ' A new reading starts from an empty table and count, not the last programme's.
+                dt5.Rows.Clear()
+                dgv2 = 0
                 BackgroundWorker3.RunWorkerAsync()
                 one = 1
             End If

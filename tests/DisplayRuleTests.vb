@@ -29,16 +29,12 @@ Public Class DisplayRuleTests
         Dim f As Form1 = AppHost.Start()
         Try
             Receive(f, 1, "a1", "最初")
-            UI(f, Sub()
-                      f.iyayo_CheckBox.Checked = True
-                      f.iyayohihyouji_CheckBox.Checked = True
-                  End Sub)
-            Receive(f, 2, "anon184", "隠れる", mail:="184")
-            Assert.Equal(1, GridRows(f).Length)
-            Assert.NotEqual(Color.Gray, Cell(f, 3).ForeColor)
-            UI(f, Sub() f.iyayohihyouji_CheckBox.Checked = False)
-            Receive(f, 3, "anon184", "名無し", mail:="184")
+            UI(f, Sub() f.iyayo_CheckBox.Checked = True)
+            Receive(f, 2, "anon184", "名無し", mail:="184")
             Assert.Equal(Color.Gray, Cell(f, 3).ForeColor)
+            UI(f, Sub() f.iyayohihyouji_CheckBox.Checked = True)
+            Receive(f, 3, "anon184", "隠れる", mail:="184")
+            Assert.Equal(2, GridRows(f).Length)
         Finally
             AppHost.Stop(f)
         End Try

@@ -19,6 +19,15 @@ Public Class PastCommentTests
             Assert.True(UI(f, Function() f.DataGridView2.Visible))
             UI(f, Sub() f.過去ログ取得LToolStripMenuItem.PerformClick())
             Assert.False(UI(f, Function() f.DataGridView2.Visible))
+            ' After a stop, another programme's past comments replace these.
+            UI(f, Sub() f.ToolStripButton2.PerformClick())
+            Post("viewer-session", "lv400", "おわり")
+            WaitFor(Function() Not UI(f, Function() f.BackgroundWorker2.IsBusy OrElse f.BackgroundWorker3.IsBusy))
+            Connect(f, "lv420")
+            WaitFor(Function() GridRows(f).Length >= 1)
+            UI(f, Sub() f.過去ログ取得LToolStripMenuItem.PerformClick())
+            WaitFor(Function() UI(f, Function() f.DataGridView2.Rows.Count > 0 AndAlso CStr(f.DataGridView2.Rows(0).Cells(3).Value) = "さようなら"))
+            Assert.Equal(1, UI(f, Function() f.DataGridView2.Rows.Count))
         Finally
             AppHost.Stop(f)
         End Try
