@@ -68,10 +68,11 @@ Public Class DialogTests
         Dim f As Form1 = AppHost.Start()
         Try
             Receive(f, 1, "abc", "最初")
-            Dim rightClick = GetType(Form1).GetMethod("DataGridView1_CellMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Dim mouseDown = GetType(Form1).GetMethod("DataGridView1_CellMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Dim rightClick = Sub(row As Integer) UI(f, Sub() mouseDown.Invoke(f, {f.DataGridView1, New DataGridViewCellMouseEventArgs(1, row, 0, 0, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))}))
             ' A right-click on the column header selects no row.
-            UI(f, Sub() rightClick.Invoke(f, {f.DataGridView1, New DataGridViewCellMouseEventArgs(1, -1, 0, 0, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))}))
-            UI(f, Sub() rightClick.Invoke(f, {f.DataGridView1, New DataGridViewCellMouseEventArgs(1, 0, 0, 0, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))}))
+            rightClick(-1)
+            rightClick(0)
             Dim k As kote = OpenDialog(Of kote)(f, Sub() f.ToolStripMenuItem1.PerformClick())
             UI(k, Sub()
                       k.TextBox1.Text = "ねこ先輩"
@@ -82,7 +83,7 @@ Public Class DialogTests
             Receive(f, 2, "abc", "二回目")
             Assert.StartsWith("2|ねこ先輩|", GridRows(f).Last())
             Assert.Equal(Color.Pink.Name, UI(f, Function() f.DataGridView1.Rows(1).DefaultCellStyle.BackColor.Name))
-            UI(f, Sub() rightClick.Invoke(f, {f.DataGridView1, New DataGridViewCellMouseEventArgs(1, 1, 0, 0, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))}))
+            rightClick(1)
             Dim ng As nglist = OpenDialog(Of nglist)(f, Sub() f.NG登録ToolStripMenuItem.PerformClick())
             UI(ng, Sub()
                        ng.Button1.PerformClick()
@@ -101,7 +102,7 @@ Public Class DialogTests
             Receive(f, 4, "abc", "また見える")
             Assert.StartsWith("4|ねこ先輩|", GridRows(f).Last())
             ' The first row still shows the id; its コテハン is deleted from there.
-            UI(f, Sub() rightClick.Invoke(f, {f.DataGridView1, New DataGridViewCellMouseEventArgs(1, 0, 0, 0, New MouseEventArgs(MouseButtons.Right, 1, 0, 0, 0))}))
+            rightClick(0)
             k = OpenDialog(Of kote)(f, Sub() f.ToolStripMenuItem1.PerformClick())
             k.BeginInvoke(Sub() k.Button3.PerformClick())
             WaitFor(Function() k.IsDisposed)
