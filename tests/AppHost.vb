@@ -59,7 +59,7 @@ Public Module AppHost
                                     waker = New Control()
                                     Dim handle As IntPtr = waker.Handle
                                     AddHandler Application.Idle, Sub()
-                                                                     If Application.OpenForms.OfType(Of Form1)().Any(Function(x) x.Visible) Then idle.Set()
+                                                                     If OpenForms().OfType(Of Form1)().Any(Function(x) x.Visible) Then idle.Set()
                                                                  End Sub
                                     For Each run As Action In runs.GetConsumingEnumerable()
                                         run()
@@ -81,12 +81,12 @@ Public Module AppHost
                      Global.My.MyApplication.Main(New String() {})
                  End Sub)
         idle.WaitOne(15000)
-        Return Application.OpenForms.OfType(Of Form1)().First()
+        Return OpenForms().OfType(Of Form1)().First()
     End Function
 
     ''' <summary>Closes the main window as the user does and waits for the program to end.</summary>
     Public Sub [Stop](ByVal f As Form1)
-        For Each d As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x IsNot f).ToArray()
+        For Each d As Form In OpenForms().Where(Function(x) x IsNot f).ToArray()
             UI(d, Sub() d.Close())
         Next
         ' A connected window is stopped first, as a user does; the reader notices the stop with the
@@ -107,6 +107,16 @@ Public Module AppHost
                                          End Sub))
         Next
     End Sub
+
+    ''' <summary>The open windows; a message box of a reader's thread can change the list while it is read.</summary>
+    Public Function OpenForms() As Form()
+        Do
+            Try
+                Return Application.OpenForms.Cast(Of Form)().ToArray()
+            Catch ex As InvalidOperationException
+            End Try
+        Loop
+    End Function
 
     Public Sub UI(ByVal c As Control, ByVal action As Action)
         c.Invoke(action)
@@ -144,7 +154,7 @@ Public Module AppHost
         f.BeginInvoke(click)
         Dim d As T = Nothing
         WaitFor(Function()
-                    d = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                    d = OpenForms().OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
                     Return d IsNot Nothing
                 End Function)
         UI(f, Sub() Application.DoEvents())
@@ -163,7 +173,7 @@ Public Module AppHost
     Public Function CloseMessage(Optional ByVal seconds As Integer = 15) As String
         Dim box As Form = Nothing
         WaitFor(Function()
-                    box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.GetType().Name = "MessageBoxForm" AndAlso x.Visible)
+                    box = OpenForms().FirstOrDefault(Function(x) x.GetType().Name = "MessageBoxForm" AndAlso x.Visible)
                     Return box IsNot Nothing
                 End Function, seconds)
         Dim text As String = box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)

@@ -28,7 +28,7 @@ Public Class DialogTests
                       f.browser_ComboBox.SelectedIndex = 1
                       f.新規番組登録NToolStripMenuItem.PerformClick()
                   End Sub)
-            Dim d As wakutori = Application.OpenForms.OfType(Of wakutori)().First()
+            Dim d As wakutori = OpenForms().OfType(Of wakutori)().First()
             UI(d, Sub()
                       d.TextBox1.Text = "新しい放送"
                       d.Button1.PerformClick()
@@ -122,8 +122,8 @@ Public Class DialogTests
                       f.CheckBox1.Checked = True
                       f.CheckBox1.Checked = False
                   End Sub)
-            Assert.Empty(Application.OpenForms.OfType(Of chikuran)())
-            Assert.Single(Application.OpenForms.OfType(Of wakutori)())
+            Assert.Empty(OpenForms().OfType(Of chikuran)())
+            Assert.Single(OpenForms().OfType(Of wakutori)())
         Finally
             AppHost.Stop(f)
         End Try

@@ -84,7 +84,7 @@ Public Class PostTests
                       d.CheckBox1.Checked = True
                       d.Button1.PerformClick()
                   End Sub)
-            WaitFor(Function() UI(f, Function() f.jidououtou_CheckBox.Checked AndAlso Application.OpenForms.OfType(Of jidouautou)().Count() = 0))
+            WaitFor(Function() UI(f, Function() f.jidououtou_CheckBox.Checked AndAlso OpenForms().OfType(Of jidouautou)().Count() = 0))
             UI(f, Sub() Application.DoEvents())
             Connect(f, "lv300")
             WaitFor(Function() GridRows(f).Length >= 1)

@@ -11,7 +11,7 @@ Public Class SaveTests
             Dim answer As New Threading.Thread(Sub()
                                                    Dim d As Form = Nothing
                                                    WaitFor(Function()
-                                                               d = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.GetType().Name = "DialogForm" AndAlso x.Visible)
+                                                               d = OpenForms().FirstOrDefault(Function(x) x.GetType().Name = "DialogForm" AndAlso x.Visible)
                                                                Return d IsNot Nothing
                                                            End Function)
                                                    d.Invoke(Sub() CType(d.AcceptButton, Button).PerformClick())

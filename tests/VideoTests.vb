@@ -9,7 +9,7 @@ Public Class VideoTests
             Connect(f, "lv600")
             WaitFor(Function() UI(f, Function() f.unei_CheckBox.Enabled))
             UI(f, Sub() f.eizouhyouji_CheckBox.Checked = True)
-            Dim view As Frm_View = Application.OpenForms.OfType(Of Frm_View)().First()
+            Dim view As Frm_View = OpenForms().OfType(Of Frm_View)().First()
             Dim d As Dlg_CaptureDevice = OpenDialog(Of Dlg_CaptureDevice)(f, Sub() view.Btn_Device.PerformClick())
             UI(d, Sub() d.Btn_OK.PerformClick())
             WaitFor(Function() UI(f, Function() view.Pic_View.Image IsNot Nothing))
