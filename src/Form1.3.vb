@@ -460,8 +460,6 @@ a:
         ' No user page is read for a past comment. This local keeps usid, which the live reader
         ' sets meanwhile for its own comment, out of test2.
         Dim usid As String = ""
-        ' No user page is read for a past comment. This local keeps usid, which the live reader
-        ' sets meanwhile for its own comment, out of test2.
         ' test2 never reads teishi, so a past comment containing disconnect makes the next test
         ' call skip Timer2.Start.
         If commentText2 Like "*disconnect*" Then

@@ -86,7 +86,7 @@ Public Module AppHost
 
     ''' <summary>Closes the main window as the user does and waits for the program to end.</summary>
     Public Sub [Stop](ByVal f As Form1)
-        For Each d As Form In OpenForms().Where(Function(x) x IsNot f).ToArray()
+        For Each d As Form In OpenForms().Where(Function(x) x IsNot f)
             UI(d, Sub() d.Close())
         Next
         ' A connected window is stopped first, as a user does; the reader notices the stop with the
