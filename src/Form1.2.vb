@@ -1,9 +1,7 @@
-Imports Twitterizer2
 Imports System.Runtime.Serialization.Formatters.Binary
 Imports Microsoft.Win32
 Imports System.Security.AccessControl
 Imports System.Security.Principal
-Imports CookieGetter
 Imports System.IO
 
 Partial Public Class Form1

@@ -5,7 +5,6 @@ Imports System.Text.RegularExpressions
 Imports System.Text.Encoding
 Imports System.Data.OleDb
 Imports System.Data
-Imports Twitterizer
 Imports System.Drawing
 
 

@@ -1,7 +1,6 @@
 Option Explicit On
 
 Imports System.Net
-Imports SerializeService = System.Xml.Serialization.XmlSerializer
 Imports System.Xml.Serialization
 Imports System.Xml
 Imports System.Net.Sockets
@@ -156,7 +155,7 @@ Partial Public Class Form1
     Dim fileName As String = ExefileDir & "\kote.xml"
     Dim fileName2 As String = ExefileDir & "\kote_color.xml"
     ' XMLシリアライザー
-    Dim Converter As SerializeService = New SerializeService(GetType(xHashTable))
+    Dim Converter As XmlSerializer = New XmlSerializer(GetType(xHashTable))
     Public Serial_Obj As xHashTable = New xHashTable
 
     Dim kakorog As Integer = 0
