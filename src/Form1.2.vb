@@ -121,7 +121,7 @@ Partial Public Class Form1
             DataGridView3.DataSource = jidouautou.ds.商品リスト
             Dim curdir As String
             curdir = _
-            My.Application.Info.DirectoryPath.ToString()
+            My.Application.Info.DirectoryPath
             ' The path is built from the executable's folder, not the current directory.
             Dim path As String = curdir & "\repcome.xml"
             jidouautou.ds.商品リスト.ReadXml(path)

@@ -22,14 +22,6 @@ Partial Public Class Form1
     ''' server closes, a stop flag is set or the worker is cancelled.
     ''' </summary>
     Private Sub BackgroundWorker2_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker2.DoWork
-        Dim ns As XNamespace = ""
-        Dim wcount As XName = ns.GetName("stream")
-        Dim commentcount As XName = ns.GetName("watch_count")
-        Dim comcount As XName = ns.GetName("comment_count")
-        Dim ms As XName = ns.GetName("ms")
-        Dim thread_id As XName = ns.GetName("thread")
-        Dim port_name As XName = ns.GetName("port")
-        Dim addres As XName = ns.GetName("addr")
         ' Static keeps the cookie for a later start of this worker without a stop in between.
         Static cookie As System.Net.Cookie
         Try
@@ -66,11 +58,11 @@ Partial Public Class Form1
             Dim commentXDoc As XDocument = XDocument.Parse(mm)
             ' Each value is the first matching element's text. Text that is not numeric throws,
             ' and the outer Catch handles it.
-            Dim watshoncount As Integer = commentXDoc.Descendants(wcount).Descendants(commentcount).Value
-            Dim comnencount As Integer = commentXDoc.Descendants(wcount).Descendants(comcount).Value
-            Dim threadid As Integer = commentXDoc.Descendants(ms).Descendants(thread_id).Value
-            Dim portname As Integer = commentXDoc.Descendants(ms).Descendants(port_name).Value
-            Dim addresn As String = commentXDoc.Descendants(ms).Descendants(addres).Value
+            Dim watshoncount As Integer = commentXDoc.Descendants("stream").Descendants("watch_count").Value
+            Dim comnencount As Integer = commentXDoc.Descendants("stream").Descendants("comment_count").Value
+            Dim threadid As Integer = commentXDoc.Descendants("ms").Descendants("thread").Value
+            Dim portname As Integer = commentXDoc.Descendants("ms").Descendants("port").Value
+            Dim addresn As String = commentXDoc.Descendants("ms").Descendants("addr").Value
             Dim maxnowatch As String
             ' Example: 12345 becomes "12,345 " with a trailing space.
             maxnowatch = String.Format("{0:#,0} ", watshoncount)
@@ -100,16 +92,16 @@ Partial Public Class Form1
                 Case 3
                     hu = String.Format("<thread thread=""{0}"" version=""20061206"" res_from=""-100"" /> ", threadid)
             End Select
-            Dim tc As Net.Sockets.TcpClient = New Net.Sockets.TcpClient(addresn, Integer.Parse(portname.ToString))
+            Dim tc As Net.Sockets.TcpClient = New Net.Sockets.TcpClient(addresn, portname)
             'サーバーから送られたデータを受信するためのNetworkStreamを取得する
-            Dim ns2 As System.Net.Sockets.NetworkStream = tc.GetStream()
+            Dim ns As System.Net.Sockets.NetworkStream = tc.GetStream()
             'データを送信する
             'System.Text.Encodingを使用して送信する
             Dim sendBytes As Byte() = System.Text.Encoding.UTF8.GetBytes(hu)
             'This protocol is end with null.
             sendBytes(sendBytes.Length - 1) = 0
             'データを送信する
-            ns2.Write(sendBytes, 0, sendBytes.Length)
+            ns.Write(sendBytes, 0, sendBytes.Length)
 
             'サーバーから送られたデータを受信する
             ' One decoder for the whole connection keeps the bytes of a character split across two
@@ -118,7 +110,7 @@ Partial Public Class Form1
             Do
                 ' New Byte(2048) gives an upper bound of 2048, which is 2049 bytes.
                 Dim resBytes As Byte() = New Byte(2048) {}
-                Dim resSize As Integer = ns2.Read(resBytes, 0, resBytes.Length)
+                Dim resSize As Integer = ns.Read(resBytes, 0, resBytes.Length)
                 '受信したデータが0バイトの時は、切断されたと判断
                 If resSize = 0 Then
                     tc.Close()
@@ -155,7 +147,7 @@ Partial Public Class Form1
                     teishi = 0
                     Cli.Dispose()
                     tc.Close()
-                    ns2.Close()
+                    ns.Close()
                     e.Cancel = True
                     Exit Sub
                 End If
@@ -164,7 +156,7 @@ Partial Public Class Form1
                     e.Cancel = True
                     Return
                 End If
-            Loop While ns2.CanRead = True
+            Loop While ns.CanRead = True
         Catch ix As Exception
             ' Any failure, including a missing user_session cookie or a dropped connection, ends
             ' the read with this message.
@@ -291,14 +283,6 @@ Partial Public Class Form1
         Dim comentcount As String
         Dim getter As ICookieGetter
         Dim cookies As System.Net.CookieCollection
-        Dim ns As XNamespace = ""
-        Dim wcount As XName = ns.GetName("stream")
-        Dim commentcount As XName = ns.GetName("watch_count")
-        Dim comcount As XName = ns.GetName("comment_count")
-        Dim ms As XName = ns.GetName("ms")
-        Dim thread_id As XName = ns.GetName("thread")
-        Dim port_name As XName = ns.GetName("port")
-        Dim addres As XName = ns.GetName("addr")
 
         Try
             Dim browsers As BrowserType
@@ -323,11 +307,11 @@ Partial Public Class Form1
             mm = EncodeGet.GetString(Dlfile)
             mm = mm.Replace(ChrW(65279), "")
             Dim commentXDoc As XDocument = XDocument.Parse(mm)
-            Dim watshoncount As Integer = commentXDoc.Descendants(wcount).Descendants(commentcount).Value
-            Dim comnencount As Integer = commentXDoc.Descendants(wcount).Descendants(comcount).Value
-            Dim threadid As Integer = commentXDoc.Descendants(ms).Descendants(thread_id).Value
-            Dim portname As Integer = commentXDoc.Descendants(ms).Descendants(port_name).Value
-            Dim addresn As String = commentXDoc.Descendants(ms).Descendants(addres).Value
+            Dim watshoncount As Integer = commentXDoc.Descendants("stream").Descendants("watch_count").Value
+            Dim comnencount As Integer = commentXDoc.Descendants("stream").Descendants("comment_count").Value
+            Dim threadid As Integer = commentXDoc.Descendants("ms").Descendants("thread").Value
+            Dim portname As Integer = commentXDoc.Descendants("ms").Descendants("port").Value
+            Dim addresn As String = commentXDoc.Descendants("ms").Descendants("addr").Value
             Dim maxnowatch As String
             maxnowatch = String.Format("{0:#,0} ", watshoncount)
             comentcount = String.Format("{0:#,0} ", comnencount)
@@ -342,22 +326,22 @@ Partial Public Class Form1
 
             hu = String.Format("<thread thread=""{0}"" version=""20061206"" res_from=""-1000"" /> ", threadid)
 
-            Dim tc As Net.Sockets.TcpClient = New Net.Sockets.TcpClient(addresn, Integer.Parse(portname.ToString))
+            Dim tc As Net.Sockets.TcpClient = New Net.Sockets.TcpClient(addresn, portname)
             'サーバーから送られたデータを受信するためのNetworkStreamを取得する
-            Dim ns2 As System.Net.Sockets.NetworkStream = tc.GetStream()
+            Dim ns As System.Net.Sockets.NetworkStream = tc.GetStream()
             'データを送信する
             'System.Text.Encodingを使用して送信する
             Dim sendBytes As Byte() = System.Text.Encoding.UTF8.GetBytes(hu)
             'This protocol is end with null.
             sendBytes(sendBytes.Length - 1) = 0
             'データを送信する
-            ns2.Write(sendBytes, 0, sendBytes.Length)
+            ns.Write(sendBytes, 0, sendBytes.Length)
 
             'サーバーから送られたデータを受信する
             Dim dec As System.Text.Decoder = System.Text.Encoding.UTF8.GetDecoder()
             Do
                 Dim resBytes As Byte() = New Byte(2048) {}
-                Dim resSize As Integer = ns2.Read(resBytes, 0, resBytes.Length)
+                Dim resSize As Integer = ns.Read(resBytes, 0, resBytes.Length)
                 '受信したデータが0バイトの時は、切断されたと判断
                 If resSize = 0 Then
                     tc.Close()
@@ -389,7 +373,7 @@ Partial Public Class Form1
                     teishi333 = 0
                     Cli.Dispose()
                     tc.Close()
-                    ns2.Close()
+                    ns.Close()
                     e.Cancel = True
                     Exit Sub
                 End If
@@ -397,7 +381,7 @@ Partial Public Class Form1
                     teishi = 0
                     Cli.Dispose()
                     tc.Close()
-                    ns2.Close()
+                    ns.Close()
                     e.Cancel = True
                     Exit Sub
                 End If
@@ -407,7 +391,7 @@ Partial Public Class Form1
                     e.Cancel = True
                     Return
                 End If
-            Loop While ns2.CanRead
+            Loop While ns.CanRead
         Catch ix As Exception
             MsgBox("コメント取得中に何らかのエラーが発生しました。")
         End Try
@@ -489,10 +473,6 @@ Partial Public Class Form1
         Dim comentcount As Integer
         Dim comentcount2 As String
 
-        Dim ns As XNamespace = ""
-        Dim wcount As XName = ns.GetName("stream")
-        Dim commentcount As XName = ns.GetName("watch_count")
-        Dim comcount As XName = ns.GetName("comment_count")
 
         Try
             Dim browsers As BrowserType
@@ -521,8 +501,8 @@ Partial Public Class Form1
             mm = mm.Replace(ChrW(65279), "")
 
             Dim commentXDoc As XDocument = XDocument.Parse(mm)
-            Dim watshoncount As Integer = commentXDoc.Descendants(wcount).Descendants(commentcount).Value
-            comentcount = commentXDoc.Descendants(wcount).Descendants(comcount).Value
+            Dim watshoncount As Integer = commentXDoc.Descendants("stream").Descendants("watch_count").Value
+            comentcount = commentXDoc.Descendants("stream").Descendants("comment_count").Value
             Dim maxnowatch As String
             maxnowatch = String.Format("{0:#,0} ", watshoncount)
             comentcount2 = String.Format("{0:#,0} ", comentcount)

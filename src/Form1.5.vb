@@ -18,7 +18,7 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub DataGridView2_RowsAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs) Handles DataGridView2.RowsAdded
         DataGridView2.CurrentCell = Nothing
-        DataGridView2.AllowUserToAddRows = (False)
+        DataGridView2.AllowUserToAddRows = False
         DataGridView2.Columns(0).Width = 60
         DataGridView2.Columns(0).DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         DataGridView2.Columns(1).Width = 90
@@ -92,18 +92,17 @@ Partial Public Class Form1
         Dim st As System.IO.Stream
         Dim sr As System.IO.StreamReader
         Dim TEXT As String
-        Dim TEXT2 As String
         Dim TEXT4 As String
         Dim REX As String
         Dim option1 As System.Text.RegularExpressions.RegexOptions
         Dim RX As System.Text.RegularExpressions.Regex
         Dim ms As System.Text.RegularExpressions.Match
-        option1 = CType((System.Text.RegularExpressions.RegexOptions.IgnoreCase Or _
-             System.Text.RegularExpressions.RegexOptions.Singleline), System.Text.RegularExpressions.RegexOptions)
+        option1 = System.Text.RegularExpressions.RegexOptions.IgnoreCase Or _
+             System.Text.RegularExpressions.RegexOptions.Singleline
         ' The host token is taken from the publish-status reply. If it is missing, TEXT4 is empty
         ' and the post is still sent with an empty token.
         REX = "<token>(.*?)</token>"
-        Dim urlw As String = String.Format("http://live.nicovideo.jp/api/getpublishstatus?v=" & lv_TextBox.Text)
+        Dim urlw As String = "http://live.nicovideo.jp/api/getpublishstatus?v=" & lv_TextBox.Text
         req = CType(HttpWebRequest.Create(urlw), HttpWebRequest)
         ' Both requests share m_cc, so the session cookies gathered earlier go with the status
         ' call and the post.
@@ -132,21 +131,19 @@ Partial Public Class Form1
             ' The reply target is cleared after use. jikakunin itself is left unchanged here.
             comeno = ""
         End If
-        ' The body is escaped above, so no brace of it reaches String.Format.
-        Dim urlwww As String = String.Format(uneicome)
 
         Dim req3 As HttpWebRequest
         Dim res3 As System.Net.WebResponse
         Dim st3 As System.IO.Stream
         Dim sr3 As System.IO.StreamReader
 
-        req3 = CType(HttpWebRequest.Create(urlwww), HttpWebRequest)
+        req3 = CType(HttpWebRequest.Create(uneicome), HttpWebRequest)
 
         req3.CookieContainer = m_cc
         res3 = req3.GetResponse
         st3 = res3.GetResponseStream()
         sr3 = New System.IO.StreamReader(st3, System.Text.Encoding.UTF8)
-        TEXT2 = sr3.ReadToEnd()
+        sr3.ReadToEnd()
         sr3.Close()
         st3.Close()
 

@@ -28,7 +28,7 @@ Partial Public Class Form1
     ''' Field initialisers run in declaration order, so this must stay above fileName3; moved below
     ''' it, fileName3 would be built from Nothing and become just "\nglist.txt".
     ''' </summary>
-    Dim ExefileDir3 As String = My.Application.Info.DirectoryPath.ToString() 'magagetti用      
+    Dim ExefileDir3 As String = My.Application.Info.DirectoryPath 'magagetti用      
     Dim fileName3 As String = ExefileDir3 & "\nglist.txt"
 
     Dim m_ComSrvThread As String    '接続するサーバーのアドレス
@@ -151,7 +151,7 @@ Partial Public Class Form1
     ''' Keep above fileName and fileName2 for the same reason: the initialisers run in declaration
     ''' order, and these two paths are built from this value.
     ''' </summary>
-    Dim ExefileDir As String = My.Application.Info.DirectoryPath.ToString() '入っているexeファイルのパス
+    Dim ExefileDir As String = My.Application.Info.DirectoryPath '入っているexeファイルのパス
     Dim fileName As String = ExefileDir & "\kote.xml"
     Dim fileName2 As String = ExefileDir & "\kote_color.xml"
     ' XMLシリアライザー

@@ -12,7 +12,6 @@ Public Class jidouautou
         ' Owner must be a Form1. This copies the checkbox state to the main form's auto-reply
         ' checkbox.
         If CheckBox1.Checked = True Then
-            Dim kousin123 As String = CType(Me.Owner, Form1).jidououtou_CheckBox.Checked
             CType(Me.Owner, Form1).jidououtou_CheckBox.Checked = True
         Else
             CType(Me.Owner, Form1).jidououtou_CheckBox.Checked = False
@@ -20,7 +19,7 @@ Public Class jidouautou
         ' The reply table is written to repcome.xml in the application folder on every close.
         Try
             Dim AppPath As String
-            AppPath = My.Application.Info.DirectoryPath.ToString()
+            AppPath = My.Application.Info.DirectoryPath
             Dim easyPath As String = AppPath & "\repcome.xml"
             ds.商品リスト.WriteXml(easyPath)
         Catch ex As Exception
@@ -36,7 +35,7 @@ Public Class jidouautou
         ' If the file is missing or unreadable, the table starts empty.
         Try
             Dim AppPath As String
-            AppPath = My.Application.Info.DirectoryPath.ToString()
+            AppPath = My.Application.Info.DirectoryPath
             Dim easyPath As String = AppPath & "\repcome.xml"
             Dim settings As New XmlReaderSettings()
             ' DTDs are refused and no resolver is set, so loading never fetches external entities.

@@ -3,7 +3,7 @@ Imports System.Xml.Serialization
 
 Public Class kote
     Dim dict As Hashtable = New Hashtable()
-    Dim ExefileDir As String = My.Application.Info.DirectoryPath.ToString()
+    Dim ExefileDir As String = My.Application.Info.DirectoryPath
     Dim fileName As String = ExefileDir & "\kote2.xml"
 
     Private Sub kote_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load

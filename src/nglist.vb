@@ -1,7 +1,7 @@
 Imports System.Text
 Imports System.IO
 Public Class nglist
-    Dim ExefileDir As String = My.Application.Info.DirectoryPath.ToString
+    Dim ExefileDir As String = My.Application.Info.DirectoryPath
     Dim fileName As String = ExefileDir & "\nglist.txt"
     Private Sub nglist_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Try

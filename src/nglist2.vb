@@ -1,7 +1,7 @@
 Imports System.IO
 
 Public Class nglist2
-    Dim ExefileDir As String = My.Application.Info.DirectoryPath.ToString
+    Dim ExefileDir As String = My.Application.Info.DirectoryPath
     Dim fileName As String = ExefileDir + "\nglist.txt"
 
     Private Sub nglist2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
