@@ -22,7 +22,7 @@ Partial Public Class Form1
             TopMost = True
         End If
 
-        Dim aaggh = ""
+        Dim bspColor = ""
 
         ' The colour word follows "/press show ". Each Remove count is 13 plus the length of that
         ' word, e.g. purple 13 + 6 = 19, red 13 + 3 = 16.
@@ -31,39 +31,39 @@ Partial Public Class Form1
             If commentText Like "/press show purple *" Then
                 s = commentText.Remove(0, 19)
                 commentText = s
-                aaggh = "purple"
+                bspColor = "purple"
             ElseIf commentText Like "/press show red *" Then
                 s = commentText.Remove(0, 16)
                 commentText = s
-                aaggh = "red"
+                bspColor = "red"
             ElseIf commentText Like "/press show pink *" Then
                 s = commentText.Remove(0, 17)
                 commentText = s
-                aaggh = "pink"
+                bspColor = "pink"
             ElseIf commentText Like "/press show orange *" Then
                 s = commentText.Remove(0, 19)
                 commentText = s
-                aaggh = "orange"
+                bspColor = "orange"
             ElseIf commentText Like "/press show blue *" Then
                 s = commentText.Remove(0, 17)
                 commentText = s
-                aaggh = "blue"
+                bspColor = "blue"
             ElseIf commentText Like "/press show white *" Then
                 s = commentText.Remove(0, 18)
                 commentText = s
-                aaggh = "white"
+                bspColor = "white"
             ElseIf commentText Like "/press show green *" Then
                 s = commentText.Remove(0, 18)
                 commentText = s
-                aaggh = "green"
+                bspColor = "green"
             ElseIf commentText Like "/press show yellow *" Then
                 s = commentText.Remove(0, 19)
                 commentText = s
-                aaggh = "yellow"
+                bspColor = "yellow"
             ElseIf commentText Like "/press show cyan *" Then
                 s = commentText.Remove(0, 17)
                 commentText = s
-                aaggh = "cyan"
+                bspColor = "cyan"
             End If
         End If
 
@@ -186,12 +186,11 @@ Partial Public Class Form1
                 ' incoming 44 add only row 42. An empty or non-numeric last number cell makes
                 ' Parse throw, and the Catch then adds the comment as it came.
                 Dim Txt_row As Integer = Me.DataGridView1.Rows.Count - 1
-                Dim ka As String = Me.DataGridView1.Item(0, Txt_row).Value
-                Dim NG As Integer = Integer.Parse(ka)
-                Dim aten As Integer = NG + 1
-                Dim zaten As Integer = Integer.Parse(commentNo)
-                If zaten <> aten Then '前のコメ番と不整合ならNG表示
-                    Me.DataGridView1.Rows.Add(aten, "", "", "※ ＮＧコメントです ※", "NG")
+                Dim lastNo As Integer = Integer.Parse(Me.DataGridView1.Item(0, Txt_row).Value)
+                Dim nextNo As Integer = lastNo + 1
+                Dim thisNo As Integer = Integer.Parse(commentNo)
+                If thisNo <> nextNo Then '前のコメ番と不整合ならNG表示
+                    Me.DataGridView1.Rows.Add(nextNo, "", "", "※ ＮＧコメントです ※", "NG")
                     Me.DataGridView1.Item(3, Txt_row + 1).Style.ForeColor = Color.Purple
                 End If
             End If
@@ -331,8 +330,8 @@ a:
             Dim Colorchange As New ColorConverter
 
             Desirablecolor = Colorchange.ConvertFromString(Serial_Obj.Item(commentUserID))
-            Dim okgreen As Integer = Me.DataGridView1.Rows.Count - 1
-            Me.DataGridView1.Rows(okgreen).DefaultCellStyle.BackColor = Desirablecolor
+            Dim Txt_row As Integer = Me.DataGridView1.Rows.Count - 1
+            Me.DataGridView1.Rows(Txt_row).DefaultCellStyle.BackColor = Desirablecolor
             '############################
         End If
 
@@ -344,39 +343,39 @@ a:
             Dim Txt_row As Integer = Me.DataGridView1.Rows.Count - 1
             Me.DataGridView1.Item(3, Txt_row).Style.ForeColor = Color.Red
         ElseIf commentPremium = "BSP" Then
-            If aaggh = "purple" Then
+            If bspColor = "purple" Then
                 Dim Txt_row As Integer = Me.DataGridView1.Rows.Count - 1
                 Me.DataGridView1.Item(3, Txt_row).Style.ForeColor = Color.Purple
                 Me.DataGridView1.Item(3, Txt_row).Style.BackColor = Color.Thistle
-            ElseIf aaggh = "red" Then
+            ElseIf bspColor = "red" Then
                 Dim Txt_row As Integer = Me.DataGridView1.Rows.Count - 1
                 Me.DataGridView1.Item(3, Txt_row).Style.ForeColor = Color.Red
                 Me.DataGridView1.Item(3, Txt_row).Style.BackColor = Color.Pink
-            ElseIf aaggh = "pink" Then
+            ElseIf bspColor = "pink" Then
                 Dim Txt_row As Integer = Me.DataGridView1.Rows.Count - 1
                 Me.DataGridView1.Item(3, Txt_row).Style.ForeColor = Color.HotPink
                 Me.DataGridView1.Item(3, Txt_row).Style.BackColor = Color.MistyRose
-            ElseIf aaggh = "orange" Then
+            ElseIf bspColor = "orange" Then
                 Dim Txt_row As Integer = Me.DataGridView1.Rows.Count - 1
                 Me.DataGridView1.Item(3, Txt_row).Style.ForeColor = Color.DarkOrange
                 Me.DataGridView1.Item(3, Txt_row).Style.BackColor = Color.AntiqueWhite
-            ElseIf aaggh = "blue" Then
+            ElseIf bspColor = "blue" Then
                 Dim Txt_row As Integer = Me.DataGridView1.Rows.Count - 1
                 Me.DataGridView1.Item(3, Txt_row).Style.ForeColor = Color.Blue
                 Me.DataGridView1.Item(3, Txt_row).Style.BackColor = Color.LightBlue
-            ElseIf aaggh = "white" Then
+            ElseIf bspColor = "white" Then
                 Dim Txt_row As Integer = Me.DataGridView1.Rows.Count - 1
                 Me.DataGridView1.Item(3, Txt_row).Style.ForeColor = Color.White
                 Me.DataGridView1.Item(3, Txt_row).Style.BackColor = Color.DarkGray
-            ElseIf aaggh = "green" Then
+            ElseIf bspColor = "green" Then
                 Dim Txt_row As Integer = Me.DataGridView1.Rows.Count - 1
                 Me.DataGridView1.Item(3, Txt_row).Style.ForeColor = Color.DarkGreen
                 Me.DataGridView1.Item(3, Txt_row).Style.BackColor = Color.LightGreen
-            ElseIf aaggh = "yellow" Then
+            ElseIf bspColor = "yellow" Then
                 Dim Txt_row As Integer = Me.DataGridView1.Rows.Count - 1
                 Me.DataGridView1.Item(3, Txt_row).Style.ForeColor = Color.Gold
                 Me.DataGridView1.Item(3, Txt_row).Style.BackColor = Color.LightYellow
-            ElseIf aaggh = "cyan" Then
+            ElseIf bspColor = "cyan" Then
                 Dim Txt_row As Integer = Me.DataGridView1.Rows.Count - 1
                 Me.DataGridView1.Item(3, Txt_row).Style.ForeColor = Color.DarkCyan
                 Me.DataGridView1.Item(3, Txt_row).Style.BackColor = Color.LightCyan
@@ -391,10 +390,10 @@ a:
         Else
             syoken.Add(commentUserID)
             If syoken_CheckBox.Checked = True Then
-                Dim okgreen As Integer = Me.DataGridView1.Rows.Count - 1
+                Dim Txt_row As Integer = Me.DataGridView1.Rows.Count - 1
                 ' A colour string that ColorConverter does not accept leaves the number uncoloured.
                 Try
-                    Me.DataGridView1(0, okgreen).Style.ForeColor = New ColorConverter().ConvertFromString(TextBox2.Text)
+                    Me.DataGridView1(0, Txt_row).Style.ForeColor = New ColorConverter().ConvertFromString(TextBox2.Text)
                 Catch ex As Exception
                 End Try
             End If
@@ -412,10 +411,10 @@ a:
                 ' whose keyword it contains. The reply goes to uneikome through jicome, comeno and
                 ' jikakunin.
                 Do Until (d > DataGridView3.RowCount - 1)
-                    Dim dai1 As String
-                    dai1 = DataGridView3.Item(0, d).Value
-                    Dim koe As Integer = InStr(commentText, dai1)
-                    If koe <> 0 Then
+                    Dim keyword As String
+                    keyword = DataGridView3.Item(0, d).Value
+                    Dim pos As Integer = InStr(commentText, keyword)
+                    If pos <> 0 Then
                         jicome = DataGridView3.Item(1, d).Value
                         comeno = commentNo
                         jikakunin = 1
@@ -465,46 +464,46 @@ a:
             teishi = 1
         End If
 
-        Dim aaggh = ""
+        Dim bspColor = ""
 
         If commentPremium2 = "BSP" Then
             Dim s As String
             If commentText2 Like "/press show purple *" Then
                 s = commentText2.Remove(0, 19)
                 commentText2 = s
-                aaggh = "purple"
+                bspColor = "purple"
             ElseIf commentText2 Like "/press show red *" Then
                 s = commentText2.Remove(0, 16)
                 commentText2 = s
-                aaggh = "red"
+                bspColor = "red"
             ElseIf commentText2 Like "/press show pink *" Then
                 s = commentText2.Remove(0, 17)
                 commentText2 = s
-                aaggh = "pink"
+                bspColor = "pink"
             ElseIf commentText2 Like "/press show orange *" Then
                 s = commentText2.Remove(0, 19)
                 commentText2 = s
-                aaggh = "orange"
+                bspColor = "orange"
             ElseIf commentText2 Like "/press show blue *" Then
                 s = commentText2.Remove(0, 17)
                 commentText2 = s
-                aaggh = "blue"
+                bspColor = "blue"
             ElseIf commentText2 Like "/press show white *" Then
                 s = commentText2.Remove(0, 18)
                 commentText2 = s
-                aaggh = "white"
+                bspColor = "white"
             ElseIf commentText2 Like "/press show green *" Then
                 s = commentText2.Remove(0, 18)
                 commentText2 = s
-                aaggh = "green"
+                bspColor = "green"
             ElseIf commentText2 Like "/press show yellow *" Then
                 s = commentText2.Remove(0, 19)
                 commentText2 = s
-                aaggh = "yellow"
+                bspColor = "yellow"
             ElseIf commentText2 Like "/press show cyan *" Then
                 s = commentText2.Remove(0, 17)
                 commentText2 = s
-                aaggh = "cyan"
+                bspColor = "cyan"
             End If
         End If
 
@@ -643,15 +642,15 @@ a:
 a:
         Try
 
-            ' aaa is the number in DataGridView1's first row minus 2: with 120 there, loading
+            ' stopNo is the number in DataGridView1's first row minus 2: with 120 there, loading
             ' stops once a past row numbered 118 is in dt5. Only then is dt5 bound to
             ' DataGridView2, and the progress update is skipped. An empty grid throws here and is
             ' ignored.
-            Dim aaa As Integer = DataGridView1.Item(0, 0).Value
-            aaa = aaa - 2
+            Dim stopNo As Integer = DataGridView1.Item(0, 0).Value
+            stopNo = stopNo - 2
             For Each dr As DataRow In dt5.Select(String.Format("{0} Like '{1}'", _
                                      "コメ番", _
-                                     aaa))
+                                     stopNo))
                 DataGridView2.AutoGenerateColumns = True
                 DataGridView2.DataSource = dt5
                 teishi333 = 1

@@ -58,46 +58,46 @@ Partial Public Class Form1
             Dim commentXDoc As XDocument = XDocument.Parse(mm)
             ' Each value is the first matching element's text. Text that is not numeric throws,
             ' and the outer Catch handles it.
-            Dim watshoncount As Integer = commentXDoc.Descendants("stream").Descendants("watch_count").Value
-            Dim comnencount As Integer = commentXDoc.Descendants("stream").Descendants("comment_count").Value
+            Dim watchCount As Integer = commentXDoc.Descendants("stream").Descendants("watch_count").Value
+            Dim commentCount As Integer = commentXDoc.Descendants("stream").Descendants("comment_count").Value
             Dim threadid As Integer = commentXDoc.Descendants("ms").Descendants("thread").Value
-            Dim portname As Integer = commentXDoc.Descendants("ms").Descendants("port").Value
-            Dim addresn As String = commentXDoc.Descendants("ms").Descendants("addr").Value
-            Dim maxnowatch As String
+            Dim port As Integer = commentXDoc.Descendants("ms").Descendants("port").Value
+            Dim addr As String = commentXDoc.Descendants("ms").Descendants("addr").Value
+            Dim watchCountText As String
             ' Example: 12345 becomes "12,345 " with a trailing space.
-            maxnowatch = String.Format("{0:#,0} ", watshoncount)
-            Dim maxcomment As String
-            maxcomment = String.Format("{0:#,0} ", comnencount)
+            watchCountText = String.Format("{0:#,0} ", watchCount)
+            Dim commentCountText As String
+            commentCountText = String.Format("{0:#,0} ", commentCount)
             Me.Invoke(Sub()
-                          ToolStripStatusLabel4.Text = maxnowatch
-                          ToolStripStatusLabel6.Text = maxcomment
+                          ToolStripStatusLabel4.Text = watchCountText
+                          ToolStripStatusLabel6.Text = commentCountText
                       End Sub)
-            Dim Yu As String = ""
+            Dim pending As String = ""
 
-            Dim bew As Integer
-            bew = kako_kome_ComboBox.SelectedIndex
-            Dim hu As String = ""
-            ' Indexes 0 to 3 choose res_from -1, -10, -50 or -100. Any other index leaves hu
+            Dim kakoIndex As Integer
+            kakoIndex = kako_kome_ComboBox.SelectedIndex
+            Dim threadTag As String = ""
+            ' Indexes 0 to 3 choose res_from -1, -10, -50 or -100. Any other index leaves threadTag
             ' empty.
-            Select Case bew
+            Select Case kakoIndex
                 Case 0
                     ' The trailing space is needed: its byte is overwritten with the null
                     ' terminator after encoding, so the tag itself stays whole. The same holds for
                     ' the other three cases.
-                    hu = String.Format("<thread thread=""{0}"" version=""20061206"" res_from=""-1"" /> ", threadid)
+                    threadTag = String.Format("<thread thread=""{0}"" version=""20061206"" res_from=""-1"" /> ", threadid)
                 Case 1
-                    hu = String.Format("<thread thread=""{0}"" version=""20061206"" res_from=""-10"" /> ", threadid)
+                    threadTag = String.Format("<thread thread=""{0}"" version=""20061206"" res_from=""-10"" /> ", threadid)
                 Case 2
-                    hu = String.Format("<thread thread=""{0}"" version=""20061206"" res_from=""-50"" /> ", threadid)
+                    threadTag = String.Format("<thread thread=""{0}"" version=""20061206"" res_from=""-50"" /> ", threadid)
                 Case 3
-                    hu = String.Format("<thread thread=""{0}"" version=""20061206"" res_from=""-100"" /> ", threadid)
+                    threadTag = String.Format("<thread thread=""{0}"" version=""20061206"" res_from=""-100"" /> ", threadid)
             End Select
-            Dim tc As Net.Sockets.TcpClient = New Net.Sockets.TcpClient(addresn, portname)
+            Dim tc As Net.Sockets.TcpClient = New Net.Sockets.TcpClient(addr, port)
             'サーバーから送られたデータを受信するためのNetworkStreamを取得する
             Dim ns As System.Net.Sockets.NetworkStream = tc.GetStream()
             'データを送信する
             'System.Text.Encodingを使用して送信する
-            Dim sendBytes As Byte() = System.Text.Encoding.UTF8.GetBytes(hu)
+            Dim sendBytes As Byte() = System.Text.Encoding.UTF8.GetBytes(threadTag)
             'This protocol is end with null.
             sendBytes(sendBytes.Length - 1) = 0
             'データを送信する
@@ -122,8 +122,8 @@ Partial Public Class Form1
                 Dim resMsg As String = New String(chars, 0, dec.GetChars(resBytes, 0, resSize, chars, 0))
                 ' A piece held over from the previous read is put in front, so a chat split across
                 ' two reads is joined again.
-                resMsg = Yu + resMsg
-                Yu = ""
+                resMsg = pending + resMsg
+                pending = ""
                 'This protocol is end with null, so use split.
                 Dim msgs As String() = resMsg.Split(New String() {vbNullChar}, StringSplitOptions.RemoveEmptyEntries)
                 For Each msg As String In msgs
@@ -136,7 +136,7 @@ Partial Public Class Form1
                     ElseIf Not msg.Contains("</chat>") Then
                         ' Only the latest piece without "</chat>" is kept. It is joined to the
                         ' start of the next read.
-                        Yu = msg
+                        pending = msg
                     Else
                         'ignore wrong message
                     End If
@@ -192,11 +192,11 @@ Partial Public Class Form1
                 Dim reo As RegexOptions = RegexOptions.Singleline Or RegexOptions.IgnoreCase
                 ' The non-greedy group captures the src of the first img tag right after
                 ' accountFace">.
-                Dim reg As Regex = New Regex("accountFace"">" & "<img src=""(.*?)""", reo)
+                Dim faceRegex As Regex = New Regex("accountFace"">" & "<img src=""(.*?)""", reo)
 
-                Dim m4 As Match = reg.Match(text)
-                If m4.Success Then
-                    Dim groups As GroupCollection = m4.Groups
+                Dim faceMatch As Match = faceRegex.Match(text)
+                If faceMatch.Success Then
+                    Dim groups As GroupCollection = faceMatch.Groups
                     kao_url = groups.Item(1).Value
                 Else
                     ' When no avatar is found, kao_url holds the user ID itself.
@@ -206,19 +206,19 @@ Partial Public Class Form1
                 ' the avatar re-read on every call.
                 If dict.ContainsKey(commentUserID) Then
                 Else
-                    Dim reg2 As Regex = New Regex("<strong>" & "(.*?)" & "</strong>", reo)
+                    Dim nameRegex As Regex = New Regex("<strong>" & "(.*?)" & "</strong>", reo)
 
-                    Dim m9 As Match = reg2.Match(text)
-                    Dim sss As String
-                    If m9.Success Then
-                        Dim groups2 As GroupCollection = m9.Groups
-                        sss = groups2.Item(1).Value
+                    Dim nameMatch As Match = nameRegex.Match(text)
+                    Dim nickname As String
+                    If nameMatch.Success Then
+                        Dim groups2 As GroupCollection = nameMatch.Groups
+                        nickname = groups2.Item(1).Value
                     Else
-                        sss = commentUserID
+                        nickname = commentUserID
                     End If
-                    dict.Item(commentUserID) = sss
+                    dict.Item(commentUserID) = nickname
                     ' If two IDs share a nickname, the later ID replaces the earlier one in dict2.
-                    dict2.Item(sss) = commentUserID
+                    dict2.Item(nickname) = commentUserID
                 End If
             End If
         Catch ex As System.Net.WebException
@@ -307,31 +307,31 @@ Partial Public Class Form1
             mm = EncodeGet.GetString(Dlfile)
             mm = mm.Replace(ChrW(65279), "")
             Dim commentXDoc As XDocument = XDocument.Parse(mm)
-            Dim watshoncount As Integer = commentXDoc.Descendants("stream").Descendants("watch_count").Value
-            Dim comnencount As Integer = commentXDoc.Descendants("stream").Descendants("comment_count").Value
+            Dim watchCount As Integer = commentXDoc.Descendants("stream").Descendants("watch_count").Value
+            Dim commentCount As Integer = commentXDoc.Descendants("stream").Descendants("comment_count").Value
             Dim threadid As Integer = commentXDoc.Descendants("ms").Descendants("thread").Value
-            Dim portname As Integer = commentXDoc.Descendants("ms").Descendants("port").Value
-            Dim addresn As String = commentXDoc.Descendants("ms").Descendants("addr").Value
-            Dim maxnowatch As String
-            maxnowatch = String.Format("{0:#,0} ", watshoncount)
-            comentcount = String.Format("{0:#,0} ", comnencount)
+            Dim port As Integer = commentXDoc.Descendants("ms").Descendants("port").Value
+            Dim addr As String = commentXDoc.Descendants("ms").Descendants("addr").Value
+            Dim watchCountText As String
+            watchCountText = String.Format("{0:#,0} ", watchCount)
+            comentcount = String.Format("{0:#,0} ", commentCount)
 
             Me.Invoke(Sub()
-                          ToolStripStatusLabel4.Text = maxnowatch
+                          ToolStripStatusLabel4.Text = watchCountText
                           ToolStripStatusLabel6.Text = comentcount
                       End Sub)
-            Dim Yu As String = ""
+            Dim pending As String = ""
 
-            Dim hu As String
+            Dim threadTag As String
 
-            hu = String.Format("<thread thread=""{0}"" version=""20061206"" res_from=""-1000"" /> ", threadid)
+            threadTag = String.Format("<thread thread=""{0}"" version=""20061206"" res_from=""-1000"" /> ", threadid)
 
-            Dim tc As Net.Sockets.TcpClient = New Net.Sockets.TcpClient(addresn, portname)
+            Dim tc As Net.Sockets.TcpClient = New Net.Sockets.TcpClient(addr, port)
             'サーバーから送られたデータを受信するためのNetworkStreamを取得する
             Dim ns As System.Net.Sockets.NetworkStream = tc.GetStream()
             'データを送信する
             'System.Text.Encodingを使用して送信する
-            Dim sendBytes As Byte() = System.Text.Encoding.UTF8.GetBytes(hu)
+            Dim sendBytes As Byte() = System.Text.Encoding.UTF8.GetBytes(threadTag)
             'This protocol is end with null.
             sendBytes(sendBytes.Length - 1) = 0
             'データを送信する
@@ -351,8 +351,8 @@ Partial Public Class Form1
                 '受信したデータを文字列に変換
                 Dim chars As Char() = New Char(resSize) {}
                 Dim resMsg As String = New String(chars, 0, dec.GetChars(resBytes, 0, resSize, chars, 0))
-                resMsg = Yu + resMsg
-                Yu = ""
+                resMsg = pending + resMsg
+                pending = ""
                 'This protocol is end with null, so use split.
                 Dim msgs As String() = resMsg.Split(New String() {vbNullChar}, StringSplitOptions.RemoveEmptyEntries)
                 For Each msg As String In msgs
@@ -363,7 +363,7 @@ Partial Public Class Form1
                     ElseIf msg.StartsWith("<view_counter") Then
                         ' 何もしない
                     ElseIf Not msg.Contains("</chat>") Then
-                        Yu = msg
+                        pending = msg
                     Else
                         'ignore wrong message
                     End If
@@ -501,14 +501,14 @@ Partial Public Class Form1
             mm = mm.Replace(ChrW(65279), "")
 
             Dim commentXDoc As XDocument = XDocument.Parse(mm)
-            Dim watshoncount As Integer = commentXDoc.Descendants("stream").Descendants("watch_count").Value
+            Dim watchCount As Integer = commentXDoc.Descendants("stream").Descendants("watch_count").Value
             comentcount = commentXDoc.Descendants("stream").Descendants("comment_count").Value
-            Dim maxnowatch As String
-            maxnowatch = String.Format("{0:#,0} ", watshoncount)
+            Dim watchCountText As String
+            watchCountText = String.Format("{0:#,0} ", watchCount)
             comentcount2 = String.Format("{0:#,0} ", comentcount)
 
 
-            ToolStripStatusLabel4.Text = maxnowatch
+            ToolStripStatusLabel4.Text = watchCountText
             ToolStripStatusLabel6.Text = comentcount2
 
 

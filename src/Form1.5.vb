@@ -92,14 +92,14 @@ Partial Public Class Form1
         Dim st As System.IO.Stream
         Dim sr As System.IO.StreamReader
         Dim TEXT As String
-        Dim TEXT4 As String
+        Dim token As String
         Dim REX As String
         Dim option1 As System.Text.RegularExpressions.RegexOptions
         Dim RX As System.Text.RegularExpressions.Regex
         Dim ms As System.Text.RegularExpressions.Match
         option1 = System.Text.RegularExpressions.RegexOptions.IgnoreCase Or _
              System.Text.RegularExpressions.RegexOptions.Singleline
-        ' The host token is taken from the publish-status reply. If it is missing, TEXT4 is empty
+        ' The host token is taken from the publish-status reply. If it is missing, token is empty
         ' and the post is still sent with an empty token.
         REX = "<token>(.*?)</token>"
         Dim urlw As String = "http://live.nicovideo.jp/api/getpublishstatus?v=" & lv_TextBox.Text
@@ -116,17 +116,17 @@ Partial Public Class Form1
         RX = New System.Text.RegularExpressions.Regex(REX, option1)
         ms = RX.Match(TEXT)
         If ms.Success Then
-            TEXT4 = ms.Groups(1).Value
+            token = ms.Groups(1).Value
         Else
-            TEXT4 = "" 'デフォルトの値を代入
+            token = "" 'デフォルトの値を代入
         End If
         Dim uneicome As String = ""
         If jikakunin = 0 Then
-            uneicome = "http://watch.live.nicovideo.jp/api/broadcast/" & (lv_TextBox.Text) & "?body=" & Uri.EscapeDataString(comtext) & "&token=" & (TEXT4)
+            uneicome = "http://watch.live.nicovideo.jp/api/broadcast/" & lv_TextBox.Text & "?body=" & Uri.EscapeDataString(comtext) & "&token=" & token
 
         Else
             ' Reply form: comeno "12" and jicome "hello" give the body ">>12さん hello".
-            uneicome = "http://watch.live.nicovideo.jp/api/broadcast/" & (lv_TextBox.Text) & "?body=" & Uri.EscapeDataString(">>" & comeno & "さん " & jicome) & "&token=" & (TEXT4)
+            uneicome = "http://watch.live.nicovideo.jp/api/broadcast/" & lv_TextBox.Text & "?body=" & Uri.EscapeDataString(">>" & comeno & "さん " & jicome) & "&token=" & token
             jicome = 0
             ' The reply target is cleared after use. jikakunin itself is left unchanged here.
             comeno = ""
