@@ -75,14 +75,14 @@ Partial Public Class Form1
         Try
             ' Each file has its own Try, so a missing or broken kote.xml does not stop the colours
             ' from loading.
-            ht3 = XmlDeserialize(fileName)
+            ht3 = XmlDeserialize(koteFileName)
         Catch ex As Exception
 
         End Try
         Try
             ' FileMode.Open throws when the file is missing. That case is swallowed like any
             ' other.
-            Using fs As FileStream = New FileStream(fileName2, FileMode.Open)
+            Using fs As FileStream = New FileStream(koteColorFileName, FileMode.Open)
                 Serial_Obj = Converter.Deserialize(fs)
             End Using
         Catch ex As Exception
@@ -107,7 +107,7 @@ Partial Public Class Form1
             ListBox1.Items.Clear()
             ' Encoding.Default is the system ANSI code page, so the file must be saved in that
             ' encoding.
-            Dim sr As New StreamReader(fileName3, System.Text.Encoding.Default)
+            Dim sr As New StreamReader(ngFileName, System.Text.Encoding.Default)
             Do While sr.Peek() <> -1
                 ListBox1.Items.Add(sr.ReadLine())
             Loop

@@ -301,13 +301,13 @@ Partial Public Class Form1
                 dai1 = ""
                 kao_url = ""
 
-                ' Blocks until other code sets add to 1, letting pending UI messages run
-                ' meanwhile; if add never becomes 1 this never returns. Resetting it to 0 makes
-                ' the next comment wait again.
-                Do Until add = 1
+                ' Blocks until other code sets gyou_tsuika to 1, letting pending UI messages
+                ' run meanwhile; if gyou_tsuika never becomes 1 this never returns. Resetting it
+                ' to 0 makes the next comment wait again.
+                Do Until gyou_tsuika = 1
                     Application.DoEvents()
                 Loop 'ロード完了までループ
-                add = 0
+                gyou_tsuika = 0
 
             End If
         Catch ex As Exception
@@ -622,10 +622,10 @@ a:
                 dai1 = ""
                 kao_url = ""
 
-                Do Until add = 1
+                Do Until gyou_tsuika = 1
                     Application.DoEvents()
                 Loop 'ロード完了までループ
-                add = 0
+                gyou_tsuika = 0
 
             End If
         Catch ex As Exception
@@ -653,7 +653,7 @@ a:
                                      stopNo))
                 DataGridView2.AutoGenerateColumns = True
                 DataGridView2.DataSource = dt5
-                teishi333 = 1
+                kako_teishi = 1
                 Exit Sub '2012.6/21に追加
             Next
         Catch ex As Exception
@@ -661,14 +661,14 @@ a:
         End Try
 
         Try
-            ' dgv2 counts past comments handled. With 300 in the first live row the bar hides
-            ' after the 296th, or after the 981st regardless. The bar stays full once dgv2 passes
-            ' that number. An empty DataGridView1 throws and shows the message box.
-            dgv2 = dgv2 + 1
-            search2 = DataGridView1.Item(0, 0).Value
-            ProgressBar1.Maximum = search2
-            ProgressBar1.Value = Math.Min(dgv2, search2)
-            If dgv2 > search2 - 5 Or dgv2 > 980 Then
+            ' kako_kensuu counts past comments handled. With 300 in the first live row the bar
+            ' hides after the 296th, or after the 981st regardless. The bar stays full once
+            ' kako_kensuu passes that number. An empty DataGridView1 throws and shows the message box.
+            kako_kensuu = kako_kensuu + 1
+            saisho_no = DataGridView1.Item(0, 0).Value
+            ProgressBar1.Maximum = saisho_no
+            ProgressBar1.Value = Math.Min(kako_kensuu, saisho_no)
+            If kako_kensuu > saisho_no - 5 Or kako_kensuu > 980 Then
                 ProgressBar1.Visible = False
             End If
         Catch ex As Exception

@@ -369,8 +369,8 @@ Partial Public Class Form1
                     End If
                 Next
                 ' Either flag ends this loop, and only the flag that fired is reset.
-                If teishi333 = 1 Then
-                    teishi333 = 0
+                If kako_teishi = 1 Then
+                    kako_teishi = 0
                     Cli.Dispose()
                     tc.Close()
                     ns.Close()
@@ -415,15 +415,15 @@ Partial Public Class Form1
         End If
     End Sub
     Private Sub DataGridView1_RowsAdded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsAddedEventArgs) Handles DataGridView1.RowsAdded
-        add = 1
+        gyou_tsuika = 1
     End Sub
     ''' <summary>
-    ''' Resets one and Get_cookie2 so the next start reads the cookie again and the past-log worker
-    ''' can run again. MCI needs stop before close for aliasName.
+    ''' Resets kako_kaishi and Get_cookie2 so the next start reads the cookie again and the past-log
+    ''' worker can run again. MCI needs stop before close for aliasName.
     ''' </summary>
     Private Sub teishi_Button_Click_1(ByVal sender As Object, ByVal e As System.EventArgs)
         teishi = 1
-        one = 0
+        kako_kaishi = 0
         BackgroundWorker1.CancelAsync()
         BackgroundWorker2.CancelAsync()
         BackgroundWorker3.CancelAsync()
@@ -530,11 +530,11 @@ Partial Public Class Form1
         ' The browser index is kept through combox_no_TextBox so it is saved with the other
         ' settings.
         combox_no_TextBox.Text = browser_ComboBox.SelectedIndex
-        XmlSerialize(fileName, ht3)
+        XmlSerialize(koteFileName, ht3)
 
 
-        ' FileMode.Create overwrites any existing fileName2.
-        Using fs As FileStream = New FileStream(fileName2, FileMode.Create)
+        ' FileMode.Create overwrites any existing koteColorFileName.
+        Using fs As FileStream = New FileStream(koteColorFileName, FileMode.Create)
             Converter.Serialize(fs, Serial_Obj)
         End Using
 
@@ -733,13 +733,13 @@ Partial Public Class Form1
             DataGridView2.AllowUserToAddRows = False
             DataGridView2.AutoSizeRowsMode = DataGridViewAutoSizeRowsMode.AllCells
 
-            ' The past-log worker starts only once until the stop button sets one back to 0.
-            If one = 0 Then
+            ' The past-log worker starts only once until the stop button sets kako_kaishi back to 0.
+            If kako_kaishi = 0 Then
                 ' A new reading starts from an empty table and count, not the last programme's.
                 dt5.Rows.Clear()
-                dgv2 = 0
+                kako_kensuu = 0
                 BackgroundWorker3.RunWorkerAsync()
-                one = 1
+                kako_kaishi = 1
             End If
         Else
 

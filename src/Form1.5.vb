@@ -238,7 +238,7 @@ Partial Public Class Form1
             ' Stop flags are set first, then cancellation is requested. CancelAsync only asks, so
             ' a worker can still be running for a moment after this.
             teishi = 1
-            one = 0
+            kako_kaishi = 0
             BackgroundWorker1.CancelAsync()
             BackgroundWorker2.CancelAsync()
             BackgroundWorker3.CancelAsync()
@@ -297,15 +297,15 @@ Partial Public Class Form1
         myForm.Dispose()
     End Sub
     Private Sub lv_TextBox_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lv_TextBox.LostFocus
-        forcs = 0
+        lv_focus = 0
     End Sub
 
     Private Sub lv_TextBox_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lv_TextBox.MouseDown
         ' Only the first click after focus is lost selects the whole id. Later clicks position the
         ' caret normally.
-        If forcs = 0 Then
+        If lv_focus = 0 Then
             lv_TextBox.SelectAll()
-            forcs = 1
+            lv_focus = 1
         End If
     End Sub
 

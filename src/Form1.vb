@@ -25,11 +25,11 @@ Partial Public Class Form1
     ''' </summary>
     Dim come_kaishi_Timer    'タイマーオブジェクト
     ''' <summary>
-    ''' Field initialisers run in declaration order, so this must stay above fileName3; moved below
-    ''' it, fileName3 would be built from Nothing and become just "\nglist.txt".
+    ''' Field initialisers run in declaration order, so this must stay above ngFileName; moved below
+    ''' it, ngFileName would be built from Nothing and become just "\nglist.txt".
     ''' </summary>
     Dim ExefileDir3 As String = My.Application.Info.DirectoryPath 'magagetti用      
-    Dim fileName3 As String = ExefileDir3 & "\nglist.txt"
+    Dim ngFileName As String = ExefileDir3 & "\nglist.txt"
 
     Dim m_ComSrvThread As String    '接続するサーバーのアドレス
 
@@ -117,11 +117,11 @@ Partial Public Class Form1
 
     Dim jikakunin As Integer = 0
 
-    Dim teishi333 As Integer = 0
+    Dim kako_teishi As Integer = 0
 
-    Dim dgv2 As Integer = 0
+    Dim kako_kensuu As Integer = 0
 
-    Dim search2 As Integer
+    Dim saisho_no As Integer
 
     Dim kome As Integer = 0
     Dim teishi As Integer = 0
@@ -139,7 +139,7 @@ Partial Public Class Form1
 
     Dim downup As Integer = 0
 
-    Dim add As Integer = 0
+    Dim gyou_tsuika As Integer = 0
 
     Dim linkc As String
 
@@ -148,25 +148,25 @@ Partial Public Class Form1
     Dim dtg As New DataTable
 
     ''' <summary>
-    ''' Keep above fileName and fileName2 for the same reason: the initialisers run in declaration
-    ''' order, and these two paths are built from this value.
+    ''' Keep above koteFileName and koteColorFileName for the same reason: the initialisers run in
+    ''' declaration order, and these two paths are built from this value.
     ''' </summary>
     Dim ExefileDir As String = My.Application.Info.DirectoryPath '入っているexeファイルのパス
-    Dim fileName As String = ExefileDir & "\kote.xml"
-    Dim fileName2 As String = ExefileDir & "\kote_color.xml"
+    Dim koteFileName As String = ExefileDir & "\kote.xml"
+    Dim koteColorFileName As String = ExefileDir & "\kote_color.xml"
     ' XMLシリアライザー
     Dim Converter As XmlSerializer = New XmlSerializer(GetType(xHashTable))
     Public Serial_Obj As xHashTable = New xHashTable
 
     Dim kakorog As Integer = 0
 
-    Dim one As Integer = 0
+    Dim kako_kaishi As Integer = 0
 
     Public eizou As Integer = 0
 
     Dim objForm As Frm_View
 
-    Dim forcs As Integer = 0
+    Dim lv_focus As Integer = 0
 
 
 #End Region
