@@ -11,9 +11,9 @@ Imports System.Drawing
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Public Sub test()
-        ' Any text containing disconnect, from anyone, sets teishi, and the end of test then skips
-        ' Timer2.Start once. Only the exact text "/disconnect" clicks ToolStripButton2.
+    Public Sub kome_hyouji()
+        ' Any text containing disconnect, from anyone, sets teishi, and the end of kome_hyouji then
+        ' skips Timer2.Start once. Only the exact text "/disconnect" clicks ToolStripButton2.
         If commentText Like "*disconnect*" Then
             teishi = 1
         End If
@@ -322,7 +322,7 @@ a:
         kote = "" 'ここでクリアしないと次コメにも反映される（カオメはレス重視、コテは全件対象）
 
         ' Serial_Obj holds a colour string for ColorConverter, such as a colour name or "#RRGGBB".
-        ' A string it cannot parse throws outside the Try and ends test early.
+        ' A string it cannot parse throws outside the Try and ends kome_hyouji early.
         If Serial_Obj.ContainsKey(commentUserID) Then
             '色付で表示(実験)
             '############################
@@ -432,7 +432,7 @@ a:
             If commentPremium <> "運営" Then
                 If commentPremium <> "放送主" Then
                     ' Errors from bouyomi are swallowed so one failed read does not stop the rest
-                    ' of test.
+                    ' of kome_hyouji.
                     Try
                         bouyomi()
                     Catch ex As Exception
@@ -450,16 +450,16 @@ a:
     End Sub
 
     ''' <summary>
-    ''' Handles one past comment from the fields ending in 2. Uses the same text cleanup as test,
-    ''' but rows go into dt5 instead of the grid, with no nickname, block list, colouring,
+    ''' Handles one past comment from the fields ending in 2. Uses the same text cleanup as
+    ''' kome_hyouji, but rows go into dt5 instead of the grid, with no nickname, block list, colouring,
     ''' auto-reply or reading aloud.
     ''' </summary>
-    Public Sub test2()
+    Public Sub kako_hyouji()
         ' No user page is read for a past comment. This local keeps usid, which the live reader
-        ' sets meanwhile for its own comment, out of test2.
+        ' sets meanwhile for its own comment, out of kako_hyouji.
         Dim usid As String = ""
-        ' test2 never reads teishi, so a past comment containing disconnect makes the next test
-        ' call skip Timer2.Start.
+        ' kako_hyouji never reads teishi, so a past comment containing disconnect makes the next
+        ' kome_hyouji call skip Timer2.Start.
         If commentText2 Like "*disconnect*" Then
             teishi = 1
         End If
@@ -507,7 +507,8 @@ a:
             End If
         End If
 
-        ' Unlike test, only community links are reduced here; other href text stays as it is.
+        ' Unlike kome_hyouji, only community links are reduced here; other href text stays as it
+        ' is.
         If commentPremium2 = "放送主" Then
             If commentText2 Like "*community*" Then
                 Dim r As Regex

@@ -443,7 +443,7 @@ Partial Public Class Form1
         Dim clickedColumn As DataGridView = CType(sender, DataGridView)
         If clickedColumn.Columns(e.ColumnIndex).Name = "Column2" Then
             linkc = DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
-            coment()
+            user_page()
 
             Dim cell As DataGridViewLinkCell = CType(clickedColumn(e.ColumnIndex, e.RowIndex), DataGridViewLinkCell)
 

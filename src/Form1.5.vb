@@ -161,8 +161,8 @@ Partial Public Class Form1
     Private Sub 自動応答JToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 自動応答JToolStripMenuItem.Click
         Dim jidouautou1 As New jidouautou
         jidouautou1.ShowDialog(Me)
-        ' The replies that test() searches are the ones just edited and saved, without the grid's
-        ' unfinished new row.
+        ' The replies that kome_hyouji() searches are the ones just edited and saved, without the
+        ' grid's unfinished new row.
         DataGridView3.DataSource = jidouautou1.ds.商品リスト.Copy()
         jidouautou1.Dispose()
     End Sub
@@ -209,8 +209,8 @@ Partial Public Class Form1
     Private Sub lv_TextBox_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lv_TextBox.Click
     End Sub
     Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton1.Click
-        ' A network failure in co or housou_jyouhou is shown; any other exception is swallowed.
-        ' Either skips the worker and timer starts that follow.
+        ' A network failure in cookie_shutoku or housou_jyouhou is shown; any other exception is
+        ' swallowed. Either skips the worker and timer starts that follow.
         Try
             If DataGridView1.Rows.Count > 0 Then
                 Dim i As Integer
@@ -223,7 +223,7 @@ Partial Public Class Form1
             ' The broadcast id is trimmed before use because it is concatenated straight into
             ' request URLs.
             lv_TextBox.Text = Trim(lv_TextBox.Text)
-            co()
+            cookie_shutoku()
             housou_jyouhou()
             BackgroundWorker2.RunWorkerAsync()
             rai_ruu_Timer.Start()

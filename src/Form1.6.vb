@@ -10,7 +10,7 @@ Partial Public Class Form1
     ''' Reads the site's cookies from the browser chosen in the combo into m_cc, once per
     ''' connection; the stop button sets Get_cookie back to 0.
     ''' </summary>
-    Private Sub co()
+    Private Sub cookie_shutoku()
         If Get_cookie = 0 Then
             Dim getter As ICookieGetter = CookieGetter.CreateInstance(browser_ComboBox.SelectedIndex)
             If getter.Status.IsAvailable = False Then
@@ -65,7 +65,7 @@ Partial Public Class Form1
 
     ''' <summary>
     ''' Reads one chat element into the given fields. The premium code becomes the label that
-    ''' test compares: 3 放送主 (BSP for a /press show command), 2 運営, 1 プレミアム.
+    ''' kome_hyouji compares: 3 放送主 (BSP for a /press show command), 2 運営, 1 プレミアム.
     ''' </summary>
     Private Shared Sub chat_bunkai(ByVal msg As String, ByRef no As String, ByRef vpos As String, ByRef hiduke As String, ByRef mail As String, ByRef user As String, ByRef premium As String, ByRef anonymity As String, ByRef text As String, ByRef jikan As String)
         Dim x As XElement = XElement.Parse(msg)
@@ -94,12 +94,12 @@ Partial Public Class Form1
         If IsDigit(commentUserID) Then
             userid()
         End If
-        Me.Invoke(New SetDelegate(AddressOf test))
+        Me.Invoke(New SetDelegate(AddressOf kome_hyouji))
     End Sub
 
     Private Sub OnReceiveChat2(ByVal msg As String)
         chat_bunkai(msg, commentNo2, commentVpos2, commentDate2, commentMaill2, commentUserID2, commentPremium2, commentAnonymity2, commentText2, stime3)
-        Me.Invoke(New SetDelegate(AddressOf test2))
+        Me.Invoke(New SetDelegate(AddressOf kako_hyouji))
     End Sub
 
     ''' <summary>The image at the address, or Nothing when it can't be read.</summary>
@@ -114,7 +114,7 @@ Partial Public Class Form1
     End Function
 
     ''' <summary>Opens the user page of the clicked name; a コテハン is mapped back to its name and a nickname to its id.</summary>
-    Private Sub coment()
+    Private Sub user_page()
         Dim id As String = linkc
         For Each de As DictionaryEntry In ht3
             If de.Value = linkc Then id = de.Key

@@ -8,7 +8,7 @@ Public Class Frm_View
     Public kakunin As Integer
 
 
-    Private Sub Frm_Main_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub Frm_View_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Trace.Listeners.Add(New TextWriterTraceListener(Console.Out))
     End Sub
 

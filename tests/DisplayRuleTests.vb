@@ -1,4 +1,4 @@
-''' <summary>The rules of Form1.test() for chats as the comment reader hands them on.</summary>
+''' <summary>The rules of Form1.kome_hyouji() for chats as the comment reader hands them on.</summary>
 Public Class DisplayRuleTests
 
     Private Shared Function Cell(ByVal f As Form1, ByVal column As Integer) As DataGridViewCellStyle
