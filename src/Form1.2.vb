@@ -83,7 +83,7 @@ Partial Public Class Form1
             ' FileMode.Open throws when the file is missing. That case is swallowed like any
             ' other.
             Using fs As FileStream = New FileStream(koteColorFileName, FileMode.Open)
-                Serial_Obj = Converter.Deserialize(fs)
+                kote_color = Converter.Deserialize(fs)
             End Using
         Catch ex As Exception
 

@@ -211,7 +211,7 @@ Partial Public Class Form1
                         End If
                     End If
                     ' From here commentUserID holds the nickname, not the raw ID, so the block
-                    ' list, the Serial_Obj colours and the syoken first-timer check below all
+                    ' list, the kote_color colours and the syoken first-timer check below all
                     ' match against the nickname.
                     If ht3.ContainsKey(commentUserID) Then
                         ' This local shadows the kote field, so clearing it here leaves the field
@@ -321,15 +321,15 @@ Partial Public Class Form1
 a:
         kote = "" 'ここでクリアしないと次コメにも反映される（カオメはレス重視、コテは全件対象）
 
-        ' Serial_Obj holds a colour string for ColorConverter, such as a colour name or "#RRGGBB".
+        ' kote_color holds a colour string for ColorConverter, such as a colour name or "#RRGGBB".
         ' A string it cannot parse throws outside the Try and ends kome_hyouji early.
-        If Serial_Obj.ContainsKey(commentUserID) Then
+        If kote_color.ContainsKey(commentUserID) Then
             '色付で表示(実験)
             '############################
             Dim Desirablecolor As Object
             Dim Colorchange As New ColorConverter
 
-            Desirablecolor = Colorchange.ConvertFromString(Serial_Obj.Item(commentUserID))
+            Desirablecolor = Colorchange.ConvertFromString(kote_color.Item(commentUserID))
             Dim Txt_row As Integer = Me.DataGridView1.Rows.Count - 1
             Me.DataGridView1.Rows(Txt_row).DefaultCellStyle.BackColor = Desirablecolor
             '############################

@@ -535,7 +535,7 @@ Partial Public Class Form1
 
         ' FileMode.Create overwrites any existing koteColorFileName.
         Using fs As FileStream = New FileStream(koteColorFileName, FileMode.Create)
-            Converter.Serialize(fs, Serial_Obj)
+            Converter.Serialize(fs, kote_color)
         End Using
 
 

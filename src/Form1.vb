@@ -156,7 +156,7 @@ Partial Public Class Form1
     Dim koteColorFileName As String = ExefileDir & "\kote_color.xml"
     ' XMLシリアライザー
     Dim Converter As XmlSerializer = New XmlSerializer(GetType(xHashTable))
-    Public Serial_Obj As xHashTable = New xHashTable
+    Public kote_color As xHashTable = New xHashTable
 
     Dim kakorog As Integer = 0
 

@@ -21,9 +21,9 @@ Public Class kote
             '例外を無視する
         End Try
         Dim serial
-        If Form1.Serial_Obj.ContainsKey(kote_Label.Text) Then
+        If Form1.kote_color.ContainsKey(kote_Label.Text) Then
             Dim cc As System.Drawing.ColorConverter = New System.Drawing.ColorConverter
-            serial = cc.ConvertFromString(Form1.Serial_Obj(kote_Label.Text))
+            serial = cc.ConvertFromString(Form1.kote_color(kote_Label.Text))
             TextBox2.BackColor = serial
         End If
     End Sub
@@ -35,7 +35,7 @@ Public Class kote
                 Dim serial As String = cc.ConvertToString(TextBox2.BackColor)
                 ' Add throws when the key already exists. The Catch then removes and re-adds the
                 ' colour under the original name, so a second save replaces it.
-                Form1.Serial_Obj.Add(kote_Label.Text, serial)
+                Form1.kote_color.Add(kote_Label.Text, serial)
 
             Else
                 ' The two tables point opposite ways. If "Taro" is entered for "abc123", then
@@ -47,14 +47,14 @@ Public Class kote
                 End If
                 Dim cc As System.Drawing.ColorConverter = New System.Drawing.ColorConverter
                 Dim serial As String = cc.ConvertToString(TextBox2.BackColor)
-                Form1.Serial_Obj.Add(TextBox1.Text, serial)
+                Form1.kote_color.Add(TextBox1.Text, serial)
             End If
 
         Catch ex As Exception
-            Form1.Serial_Obj.Remove(kote_Label.Text)
+            Form1.kote_color.Remove(kote_Label.Text)
             Dim cc As System.Drawing.ColorConverter = New System.Drawing.ColorConverter
             Dim serial As String = cc.ConvertToString(TextBox2.BackColor)
-            Form1.Serial_Obj.Add(kote_Label.Text, serial)
+            Form1.kote_color.Add(kote_Label.Text, serial)
         End Try
         ' The file is rewritten on every OK, even when only the colour changed.
         XmlSerialize(fileName, dict)

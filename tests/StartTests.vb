@@ -17,7 +17,7 @@ Public Class StartTests
             Assert.Equal(746, f.Width)
             Assert.Equal({"荒らし"}, UI(f, Function() f.ListBox1.Items.Cast(Of String)().ToArray()))
             Assert.Equal("はなちゃん", f.ht3("2000002"))
-            Assert.Equal("Pink", f.Serial_Obj("はなちゃん"))
+            Assert.Equal("Pink", f.kote_color("はなちゃん"))
             Assert.Equal("いらっしゃい", UI(f, Function() f.DataGridView3.Item(1, 0).Value))
             f.ht3("3000003") = "うんえい"
             IO.File.Delete(kote)
