@@ -406,23 +406,25 @@ a:
         ' Auto-reply depends on unei_CheckBox being enabled, not checked.
         If unei_CheckBox.Enabled = True Then
             If jidououtou_CheckBox.Checked = True Then
-                Dim d As Integer = 0 'カウンタ変数を初期化
-                ' Looks for each keyword cell inside the comment text and stops at the first row
-                ' whose keyword it contains. The reply goes to uneikome through jicome, comeno and
-                ' jikakunin.
-                Do Until (d > DataGridView3.RowCount - 1)
-                    Dim keyword As String
-                    keyword = DataGridView3.Item(0, d).Value
-                    Dim pos As Integer = InStr(commentText, keyword)
-                    If pos <> 0 Then
-                        jicome = DataGridView3.Item(1, d).Value
-                        comeno = commentNo
-                        jikakunin = 1
-                        uneikome()
-                        Exit Do
-                    End If
-                    d = d + 1 'カウンタ変数を1増やす
-                Loop
+                If commentPremium <> "放送主" Then
+                    Dim d As Integer = 0 'カウンタ変数を初期化
+                    ' Looks for each keyword cell inside the comment text and stops at the first row
+                    ' whose keyword it contains. The reply goes to uneikome through jicome, comeno and
+                    ' jikakunin. Comments from 放送主 are not answered, since every reply is posted as one.
+                    Do Until (d > DataGridView3.RowCount - 1)
+                        Dim keyword As String
+                        keyword = DataGridView3.Item(0, d).Value
+                        Dim pos As Integer = InStr(commentText, keyword)
+                        If pos <> 0 Then
+                            jicome = DataGridView3.Item(1, d).Value
+                            comeno = commentNo
+                            jikakunin = 1
+                            uneikome()
+                            Exit Do
+                        End If
+                        d = d + 1 'カウンタ変数を1増やす
+                    Loop
+                End If
             End If
 
         End If

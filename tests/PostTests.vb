@@ -90,6 +90,8 @@ Public Class PostTests
             WaitFor(Function() GridRows(f).Length >= 1)
             Dim no As Integer = Post("viewer-session", "lv300", "みなさんおはよう")
             Assert.Equal("放送主", LastRow(f, ">>" & no & "さん おはよう！")(4))
+            Threading.Thread.Sleep(2000)
+            Assert.Single(GridRows(f).Where(Function(r) r.Contains("おはよう！")))
         Finally
             AppHost.Stop(f)
         End Try
